@@ -479,7 +479,7 @@ Partial Public Class Form1
                 ' 1 is DialogResult.OK.
                 Case 1 'buttonların sayısına göre dönüş
                     'ok oldu ise file save sy
-                    iString = Mid(iString, 1, InStr(iString, "TrRs = ", 1) - 1)
+                    iString = Mid(iString, 1, InStr(iString, "TrRs = ", CompareMethod.Text) - 1)
                     If RadioButton2.Checked = True Then
                         My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\türkçeRus1.txt", iString, False)
                     Else

@@ -38,7 +38,7 @@ Partial Public Class Form1
 
             ' The "başa" anchor is placed right after the opening body tag. Every back-to-top link
             ' built below points to it.
-            imleçYeri = InStr(girişdeğişken, "<body", 1)
+            imleçYeri = InStr(girişdeğişken, "<body", CompareMethod.Text)
             imleçYeri = InStr(imleçYeri + 1, girişdeğişken, ">", 1)
             girişdeğişken = Mid(girişdeğişken, 1, imleçYeri) & "<a name=""başa""></a>" & Mid(girişdeğişken, imleçYeri + 1)
             If MessagesMenu.Checked Then MsgBox("Top sign placed here! : " & Mid(girişdeğişken, imleçYeri, 50))
@@ -64,7 +64,7 @@ Partial Public Class Form1
             ' it is ignored. The marker itself is removed once marking is over.
             bulundu = InStr(InStr(girişdeğişken, "&Sayfalara_Linkler;", CompareMethod.Text), girişdeğişken, k, 1)
         Else
-            bulundu = InStr(girişdeğişken, k, 1)
+            bulundu = InStr(girişdeğişken, k, CompareMethod.Text)
         End If
 
         If MessagesMenu.Checked Then
@@ -116,7 +116,7 @@ Partial Public Class Form1
             If MessagesMenu.Checked Then MsgBox(Trim(Mid(girişdeğişken, brc + 1, InStr(brc + 1, girişdeğişken, "<", 1) - brc - 1)), MsgBoxStyle.OkCancel)
             ' Headings that are already marked are left alone, so a second run does not mark them
             ' twice.
-            If InStr(başlık, "aaa#", 1) > 0 Or InStr(başlık, "ccc#", 1) > 0 Then
+            If InStr(başlık, "aaa#", CompareMethod.Text) > 0 Or InStr(başlık, "ccc#", CompareMethod.Text) > 0 Then
 
             ElseIf başlık.Length >= h Then
                 If Mid(başlık, 1, 2) = vbCrLf Then
@@ -177,8 +177,8 @@ Partial Public Class Form1
 
         ' Second pass for <b>, <i> and <u>. Each line after a <br> inside the element becomes its
         ' own heading.
-        If (k = "<b>" Or k = "<i>" Or k = "<u>") AndAlso InStr(girişdeğişken, "aa#", 1) > 0 Then
-            bulundu = InStr(girişdeğişken, "aa#", 1)
+        If (k = "<b>" Or k = "<i>" Or k = "<u>") AndAlso InStr(girişdeğişken, "aa#", CompareMethod.Text) > 0 Then
+            bulundu = InStr(girişdeğişken, "aa#", CompareMethod.Text)
             Do While bulundu > 0
                 ' Adding 3 skips past "aa#". "aa#" is also found inside "aaa#", so both kinds of
                 ' mark are visited.
@@ -208,7 +208,7 @@ Partial Public Class Form1
                             yazıBoyu = Mid(girişdeğişken, brk, brc - brk)
                             ' This finds the last ">" in the segment so brk can skip its tags. For
                             ' the segment "<span>Title", y2 is 6 and brk lands on "T".
-                            y1 = InStr(yazıBoyu, "<", 1)
+                            y1 = InStr(yazıBoyu, "<", CompareMethod.Text)
                             y2 = 0
                             Do While y1 > 0
                                 y2 = InStr(y1, yazıBoyu, ">", 1)
@@ -228,7 +228,7 @@ Partial Public Class Form1
 
                             If Trim(yazıBoyu).Length >= h Then
 
-                                If InStr(yazıBoyu, "aa#", 1) > 0 Or InStr(yazıBoyu, "ccc#", 1) > 0 Then
+                                If InStr(yazıBoyu, "aa#", CompareMethod.Text) > 0 Or InStr(yazıBoyu, "ccc#", CompareMethod.Text) > 0 Then
 
                                 ElseIf TitleDeselectToolStripMenuItem.Checked = True Then
 
@@ -262,7 +262,7 @@ Partial Public Class Form1
                         ElseIf (InStr(brk, girişdeğişken, "<br>", 1) - brk) >= h Then
 
                             yazıBoyu = Mid(girişdeğişken, brk, InStr(brk, girişdeğişken, "<br>", 1) - brk)
-                            y1 = InStr(yazıBoyu, "<", 1)
+                            y1 = InStr(yazıBoyu, "<", CompareMethod.Text)
                             y2 = 0
                             Do While y1 > 0
                                 y2 = InStr(y1, yazıBoyu, ">", 1)
@@ -282,7 +282,7 @@ Partial Public Class Form1
                             yazıBoyu = Replace(yazıBoyu, vbLf, "", 1, -1, CompareMethod.Text)
 
                             If Trim(yazıBoyu).Length >= h Then
-                                If InStr(yazıBoyu, "aa#", 1) > 0 Or InStr(yazıBoyu, "ccc#", 1) > 0 Then
+                                If InStr(yazıBoyu, "aa#", CompareMethod.Text) > 0 Or InStr(yazıBoyu, "ccc#", CompareMethod.Text) > 0 Then
 
                                 ElseIf TitleDeselectToolStripMenuItem.Checked = True Then
 
@@ -579,7 +579,7 @@ Ptitlekaldimi:
             linkkodu = Replace(linkkodu, "</a>", başlık & "</a>")
 
             If Not TotopToolStripMenuItem.Checked = True Then
-                bulundum = InStr(mevcutBasliksi, "&nbsp;", 1)
+                bulundum = InStr(mevcutBasliksi, "&nbsp;", CompareMethod.Text)
                 If bulundum > 0 Then
                     Do
                         ' The heading splits at the "&nbsp;" that covers its midpoint. The split
@@ -602,10 +602,10 @@ Ptitlekaldimi:
                 Dim bulundularYukarda As String
                 ' The first part of the heading links to its contents entry. The rest of the
                 ' heading links back to the top.
-                bulundularYukarda = Mid(linkkodu, 1, InStr(linkkodu, mevcutBasliksi, 1) + bulundum - 1) & Mid(linkkodu, InStr(linkkodu, mevcutBasliksi, 1) + mevcutBasliksi.Length)
+                bulundularYukarda = Mid(linkkodu, 1, InStr(linkkodu, mevcutBasliksi, CompareMethod.Text) + bulundum - 1) & Mid(linkkodu, InStr(linkkodu, mevcutBasliksi, CompareMethod.Text) + mevcutBasliksi.Length)
 
                 Dim yoldageri As String
-                yoldageri = Mid(linkkodu, 1, InStr(linkkodu, mevcutBasliksi, 1) - 1) & Mid(linkkodu, InStr(linkkodu, mevcutBasliksi, 1) + bulundum)
+                yoldageri = Mid(linkkodu, 1, InStr(linkkodu, mevcutBasliksi, CompareMethod.Text) - 1) & Mid(linkkodu, InStr(linkkodu, mevcutBasliksi, CompareMethod.Text) + bulundum)
 
                 If Len(başlıkKodu) > 2 Then
                     ' "yerimleci0" gives the target "erimleci0". This matches the anchor name
@@ -625,7 +625,7 @@ Ptitlekaldimi:
             ' after it is then deleted, since the link now carries that text.
             girişdeğişken = Mid(girişdeğişken, 1, brc - 1) & linkkodu & Mid(girişdeğişken, brc)
 
-            If InStr(başlık, "</span>", 1) > 0 Then
+            If InStr(başlık, "</span>", CompareMethod.Text) > 0 Then
 
                 bulundum = InStr(brc + Len(linkkodu), girişdeğişken, mevcutBasliksi, 1)
                 If bulundum > 0 Then girişdeğişken = Mid(girişdeğişken, 1, bulundum - 1) & Mid(girişdeğişken, bulundum + Len(mevcutBasliksi))

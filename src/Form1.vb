@@ -131,6 +131,9 @@ Partial Public Class Form1
     ''' </summary>
     Dim uzunlukLong As Long
     Dim webbrowserKontrol As Integer
+    Dim areaSize As Integer
+    Dim h, j As Integer
+    Dim k As String
 
     ''' <summary>
     ''' InitializeComponent must run first in the constructor. Every control field is Nothing until
