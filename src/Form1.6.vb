@@ -124,6 +124,56 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub YoyudjToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YoyudjToolStripMenuItem.Click
+        YoyudjToolStripMenuItem.Checked = Not YoyudjToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub HtmLinkAddBulmaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HtmLinkAddBulmaToolStripMenuItem.Click
+        HtmLinkAddBulmaToolStripMenuItem.Checked = Not HtmLinkAddBulmaToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub HtmLongPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HtmLongPageToolStripMenuItem.Click
+        HtmLongPageToolStripMenuItem.Checked = Not HtmLongPageToolStripMenuItem.Checked
+        htmLongPageClick()
+    End Sub
+
+    Private Sub HtmDocLinksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HtmDocLinksToolStripMenuItem.Click
+        HtmDocLinksToolStripMenuItem.Checked = Not HtmDocLinksToolStripMenuItem.Checked
+        htmDocLinksClick()
+    End Sub
+
+    Private Sub İmageAddressAddToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles İmageAddressAddToolStripMenuItem.Click
+        İmageAddressAddToolStripMenuItem.Checked = Not İmageAddressAddToolStripMenuItem.Checked
+        İmageAddressAddClick()
+    End Sub
+
+    Private Sub LinkAddressAddToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkAddressAddToolStripMenuItem.Click
+        LinkAddressAddToolStripMenuItem.Checked = Not LinkAddressAddToolStripMenuItem.Checked
+        LinkAddressAddClick()
+    End Sub
+
+    ' These routines store the state that their caller has already set; they don't toggle it.
+    Private Sub htmLongPageClick()
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "htmLongPageMenu", HtmLongPageToolStripMenuItem.Checked.ToString)
+    End Sub
+
+    Private Sub htmDocLinksClick()
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "htmDocLinksMenu", HtmDocLinksToolStripMenuItem.Checked.ToString)
+        ' As in Form1_Load, the two items follow htm doc links.
+        İmageAddressAddToolStripMenuItem.Checked = HtmDocLinksToolStripMenuItem.Checked
+        LinkAddressAddToolStripMenuItem.Checked = HtmDocLinksToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub İmageAddressAddClick()
+        ' htm doc links stays checked while either of its two items is.
+        HtmDocLinksToolStripMenuItem.Checked = İmageAddressAddToolStripMenuItem.Checked Or LinkAddressAddToolStripMenuItem.Checked
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "htmDocLinksMenu", HtmDocLinksToolStripMenuItem.Checked.ToString)
+    End Sub
+
+    Private Sub LinkAddressAddClick()
+        İmageAddressAddClick()
+    End Sub
+
     Private Sub RenameFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameFilesToolStripMenuItem.Click
         If RenameFilesToolStripMenuItem.Checked = False Then
             RenameFilesToolStripMenuItem.Checked = True
