@@ -389,6 +389,33 @@ converting:
 
     End Function
 
+    ''' <summary>
+    ''' Converts the letters of an HTML document's text, run by run, as Altogether_Convert converts
+    ''' plain text. Tags, comments, character references, script and style content and the parts
+    ''' inside &lt;ru&gt;...&lt;/ru&gt; stay as they are.
+    ''' </summary>
+    Private Function functionHtmDocumentDüzenleme(ByVal aString As String)
+        ' The group keeps the markup in the array: text runs at even indexes, markup at odd ones.
+        Dim parçalar() As String = RegularExpressions.Regex.Split(aString, "(?is)(<!--.*?-->|<script\b.*?</script>|<style\b.*?</style>|<ru>.*?</ru>|<[^>]*>|&#?\w+;)")
+        Dim konum As Integer = 0
+        For i As Integer = 0 To UBound(parçalar)
+            ProgressBar1.Value = Math.Min(ProgressBar1.Maximum, ProgressBar1.Minimum + konum)
+            konum += Len(parçalar(i))
+            If i Mod 2 = 0 Then parçalar(i) = teksKarşılıkBulma(harfDüzeltme(parçalar(i), "evet"))
+        Next
+        aString = String.Join("", parçalar)
+        If HtmDocLinksToolStripMenuItem.Checked = True Then aString = linkleriDüzeltme(aString)
+        If CheckBox1.Checked = True Then
+            TextBox1.AppendText(vbCrLf & vbCrLf & aString)
+            WebBrowser1.DocumentText = aString
+            ' convertButton_Click does not convert a page carrying this mark again.
+            TextBox5.Text = "GalteZa-CONVERTED:" & TextBox5.Text
+            ' WebBrowser1_Navigated offers Save As once for the converted page.
+            webbrowserKontrol = 1
+        End If
+        Return aString
+    End Function
+
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
 
     End Sub

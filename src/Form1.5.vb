@@ -58,7 +58,7 @@ Partial Public Class Form1
                             If Host = Nothing Then
                                 ' The browser's host is used only while the browser panel is
                                 ' shown; otherwise the user is asked.
-                                If TableLayoutPanel1.Visible = True And Not WebBrowser1.Url.Host = Nothing Then
+                                If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
 
                                     Try
                                         Host = WebBrowser1.Url.Host
@@ -223,7 +223,7 @@ Partial Public Class Form1
                     ' Unlike the image section, this prompt neither reads nor saves the registry.
                     If Host = Nothing Then
 
-                        If TableLayoutPanel1.Visible = True And Not WebBrowser1.Url.Host = Nothing Then
+                        If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
 
 
                             Try
@@ -433,7 +433,7 @@ Partial Public Class Form1
                     If InStr(imgLinkName, "http://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
-                            If TableLayoutPanel1.Visible = True And Not WebBrowser1.Url.Host = Nothing Then
+                            If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
                                 Try
                                     Host = WebBrowser1.Url.Host
 
@@ -548,7 +548,7 @@ Partial Public Class Form1
                     If InStr(imgLinkName, "http://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
-                            If TableLayoutPanel1.Visible = True And Not WebBrowser1.Url.Host = Nothing Then
+                            If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
                                 Try
                                     Host = WebBrowser1.Url.Host
 
@@ -678,7 +678,7 @@ Partial Public Class Form1
                     If InStr(imgLinkName, "http://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
-                            If TableLayoutPanel1.Visible = True And Not WebBrowser1.Url.Host = Nothing Then
+                            If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
                                 Try
                                     Host = WebBrowser1.Url.Host
 
