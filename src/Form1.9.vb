@@ -114,6 +114,8 @@ Partial Public Class Form1
             ' The default is the chosen file's extension without the dot, e.g. "htm".
             uzanti = InputBox("File extension?", "File extension", Mid(OpenFileDialog1.FileName, OpenFileDialog1.FileName.LastIndexOf(".") + 2))
             For Each foundFile As String In My.Computer.FileSystem.GetFiles(katlogdizin, FileIO.SearchOption.SearchTopLevelOnly, "*." & uzanti)
+                ' The steps below split the path at backslashes, which GetFiles does not give under Mono.
+                foundFile = Replace(foundFile, "/", "\")
                 TextBox1.Text = UCase(foundFile)
                 If Me.HtmConvertToolStripMenuItem.Checked Or Me.LinkRegulationsToolStripMenuItem.Checked Or Me.TitleLinksMenuItem.Checked Or Me.TablePageLinksToolStripMenuItem.Checked Then
                     hedef = My.Computer.FileSystem.ReadAllText(foundFile)
