@@ -1,0 +1,45 @@
+''' <summary>Job 9: HTML documents converted through Altogether Conversion and Files Regulations RUN.</summary>
+Public Class HtmlTests
+    Const Page As String = "<html><head><title>Merhaba</title></head><body><p class=""Ya"">merhaba <b>dünya</b> &nbsp; <ru>merhaba</ru></p><script>var ya=1;</script></body></html>"
+
+    <Fact>
+    Sub AltogetherConversionConvertsOnlyTheTextOfAPage()
+        Using f = Start()
+            f.TextBox2.Text = Page
+            f.Button1.PerformClick()
+            Assert.Equal(vbCrLf & vbCrLf & "<html><head><title>Мeрхаба</title></head><body><p class=""Ya"">мeрхаба <b>дюня</b> &nbsp; <ru>merhaba</ru></p><script>var ya=1;</script></body></html>", f.TextBox1.Text)
+            Assert.True(f.CheckBox1.Checked)
+            Assert.StartsWith("GalteZa-CONVERTED:", f.TextBox5.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub HtmDocLinksAddTheHostToImageAddresses()
+        Using f = Start()
+            f.HtmDocLinksToolStripMenuItem.PerformClick()
+            Assert.True(f.İmageAddressAddToolStripMenuItem.Checked)
+            f.TextBox2.Text = "<html><head></head><body><img src=""a.gif""></body></html>"
+            Answer("www.example.org")
+            f.Button1.PerformClick()
+            Assert.Contains("<img src=""http://www.example.org/a.gif"">", f.TextBox1.Text)
+            Assert.Contains("host address", Seen.Last, StringComparison.OrdinalIgnoreCase)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub FilesRegulationsWithCharConvertWritesConvertedCopies()
+        Dim folder = NewFolder("charconvert")
+        File.WriteAllText(folder & "/page001.htm", "<html><body><p>merhaba</p></body></html>")
+        File.WriteAllText(folder & "/page002.htm", "<html><body><p>dünya</p></body></html>")
+        Using f = Start()
+            f.HtmConvertToolStripMenuItem.PerformClick()
+            f.TablePageLinksToolStripMenuItem.PerformClick()
+            f.TitleLinksMenuItem.PerformClick()
+            Answer(Typed(folder & "/page001.htm"), "htm")
+            f.FilesRegulationsToolStripMenuItem.PerformClick()
+            Assert.EndsWith("JOB ACCOMPLISHED!", f.TextBox1.Text)
+        End Using
+        Assert.Equal("<html><body><p>мeрхаба</p></body></html>", File.ReadAllText(folder & "/page/page001.htm"))
+        Assert.Equal("<html><body><p>дюня</p></body></html>", File.ReadAllText(folder & "/page/page002.htm"))
+    End Sub
+End Class
