@@ -248,10 +248,10 @@ Partial Public Class Form1
         End If
         Table2 = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Hypertml_Table2.txt")
 
-        If Not My.Computer.FileSystem.FileExists(Application.StartupPath & "\Hypertml_linklerTop.txt") Then
+        If Not My.Computer.FileSystem.FileExists(Application.StartupPath & "\Hypertml_linkler.txt") Then
             LinklersUAT("linkler")
         End If
-        linklerTop = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Hypertml_linklerTop.txt")
+        linklerTop = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Hypertml_linkler.txt")
         Dim sayfaAdresi As String = Mid(fileName, 1, fileName.LastIndexOf("."))
         sayfaAdresi = Mid(fileName, fileName.LastIndexOf("\") + 2)
         digitNumber = InputBox("Enter the number of the first page", "First Page Number", 1)

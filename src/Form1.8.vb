@@ -54,6 +54,35 @@ Partial Public Class Form1
 </TABLE>
 "
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Hypertml_Table1.txt", writeLink, False)
+            Case "Table3"
+                ' The one-column form of Table1: the body takes the whole width, with no title column.
+                writeLink = "
+<TABLE BORDER = 1 WIDTH = 100% cellpadding = 2 cellspacing = 0  bgcolor=#b8f8c4>     <TR>
+<TH  WIDTH = 30% ALIGN = CENTER>&nbsp;HOME PAGE&nbsp;</TH>
+<TH  WIDTH = 25% ALIGN = CENTER>&ÖncekiSayfa;</TH>
+<TH  WIDTH = 20% ALIGN = CENTER>&Sayfa;</TH>
+<TH  WIDTH = 25% ALIGN = CENTER>&SonrakiSayfa;</TH>
+     </TR>
+     <TR>
+<TD COLSPAN = 4 VALIGN = Top><br>
+
+<TABLE CellPadding = 20>
+     <TR>
+<TD>&gövde1;</TD>
+     </TR>
+</TABLE>
+
+</TD>
+     </TR>
+     <TR>
+<TD>&nbsp;</TD>
+<TH ALIGN = CENTER>&ÖncekiSayfa1;</TH>
+<TH ALIGN = CENTER>&Sayfa1;</TH>
+<TH ALIGN = CENTER>&SonrakiSayfa1;</TH>
+     </TR>
+</TABLE>
+"
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Hypertml_Table3.txt", writeLink, False)
             Case "Table2"
                 writeLink = "     
      <TR>
