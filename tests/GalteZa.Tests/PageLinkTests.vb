@@ -1,0 +1,51 @@
+''' <summary>Jobs 15 and 16: Files Regulations RUN's page links, and title_links DO.</summary>
+Public Class PageLinkTests
+    ''' <summary>Two pages with a bold heading each; the title place finder is set to bold.</summary>
+    Private Function Pages(name As String) As String
+        Dim folder = NewFolder(name)
+        For Each n In {"001", "002"}
+            File.WriteAllText(folder & "/page" & n & ".htm", "<html><head><title>Sayfa</title></head><body><p><b>Başlık " & n & "</b></p><p>metin</p></body></html>")
+        Next
+        Return folder
+    End Function
+
+    <Fact>
+    Sub FilesRegulationsWritesTheLinkedPages()
+        Dim folder = Pages("pagelinks")
+        Using f = Start()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
+            Answer(Typed(folder & "/page001.htm"), "1")
+            f.FilesRegulationsToolStripMenuItem.PerformClick()
+            Assert.EndsWith("JOB ACCOMPLISHED!", f.TextBox1.Text)
+        End Using
+        For Each name In {"linklerTop.html", "linkler.html", "index.html", "mainFrame.html"}
+            Assert.True(File.Exists(folder & "/page/" & name), name)
+        Next
+        Assert.Contains("<title>page</title>", File.ReadAllText(folder & "/page/mainFrame.html"), StringComparison.OrdinalIgnoreCase)
+        Assert.Contains("""page002.htm""", File.ReadAllText(folder & "/page/linklerTop.html"))
+        Dim first = File.ReadAllText(folder & "/page/page001.htm")
+        Dim second = File.ReadAllText(folder & "/page/page002.htm")
+        ' Each page sits inside the table, with a link to the next or the previous page.
+        Assert.Matches("(?s)<TABLE.*<p>metin</p>.*</TABLE>", first)
+        Assert.Contains("<a href=""page002.htm"">002</a>", first)
+        Assert.DoesNotContain("page000", first)
+        Assert.Contains("<a href=""page001.htm"">001</a>", second)
+        Assert.DoesNotContain("page003", second)
+        ' The heading found by the title place finder links to the contents entry.
+        Assert.Contains("yerimleci0", first)
+    End Sub
+
+    <Fact>
+    Sub TitleLinksDoSavesThePageWithItsTitleLinks()
+        Dim folder = Pages("titlelinks")
+        Using f = Start()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
+            Answer(Typed(folder & "/page001.htm"))
+            f.TitleLinksToolStripMenuItem.PerformClick()
+            Assert.Equal("APPLICATION ACCOMPLISHED!", f.TextBox1.Text)
+        End Using
+        Dim page = File.ReadAllText(folder & "/page/page001.htm")
+        Assert.Contains("<option value=""#yerimleci0"">", page)
+        Assert.Contains("<a name=""başa""></a>", page)
+    End Sub
+End Class
