@@ -60,6 +60,11 @@ Module Harness
         Return path
     End Function
 
+    ''' <summary>Raises a control's event as the user's keyboard or mouse does, e.g. Raise(box, "OnKeyDown", New KeyEventArgs(Keys.Return)).</summary>
+    Sub Raise(c As Control, method As String, e As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
     Private Sub Tick(sender As Object, e As EventArgs) Handles ticker.Tick
         Dim dialog As Form = Nothing
         For Each f As Form In Application.OpenForms
