@@ -68,7 +68,7 @@ Partial Public Class Form1
         totalRegulationNumber = Mid(cvp, 1, InStr(cvp, "/", vbTextCompare) - 1)
         currentNumber = Mid(cvp, InStr(cvp, "/", vbTextCompare) + 1, InStr(cvp, ":") - (InStr(cvp, "/", vbTextCompare) + 1))
         ' The first step's label has no "?" part, so the counter starts at 1.
-        If currentNumber = 1 Then sonuç = 1 Else sonuç = Mid(cvp, InStr(cvp, "?", vbTextCompare) + 1)
+        If currentNumber = 1 Then sonuç = 1 Else sonuç = Val(Mid(cvp, InStr(cvp, "?", vbTextCompare) + 1))
         If currentNumber < totalRegulationNumber Then
             MsgBox("Cancelled! So this enter not saved!")
             ' Step n shows the entry stored under index n, since step 1 showed index 0. The entry

@@ -419,7 +419,7 @@ Partial Public Class Form1
             If saveNumber = 1 Then
                 selectedPageNumber = 1
             Else
-                selectedPageNumber = Mid(searching, InStr(searching, "?", CompareMethod.Text) + 1, InStr(searching, "TITLE:", CompareMethod.Text) - InStr(searching, "?", CompareMethod.Text) - 1)
+                selectedPageNumber = Val(Mid(searching, InStr(searching, "?", CompareMethod.Text) + 1))
             End If
 
             If saveNumber < regulationNumber Then
