@@ -29,6 +29,7 @@ Module Harness
     ''' <summary>Opens a new window against the options stored now.</summary>
     Function Reopen() As Form1
         Seen.Clear()
+        answers.Clear()
         ticker.Start()
         Dim f As New Form1
         f.Show()
@@ -81,14 +82,16 @@ Module Harness
         Else
             Seen.Add(String.Join(" ", controls.OfType(Of Label).Select(Function(l) l.Text)))
         End If
-        Dim buttons = controls.OfType(Of Button)
+        Dim button As Button
         If answer = "Cancel" OrElse (message IsNot Nothing AndAlso answer IsNot Nothing) Then
-            buttons.First(Function(b) b.Text = answer).PerformClick()
-            Return
+            button = controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = answer)
+        Else
+            If answer IsNot Nothing AndAlso file IsNot Nothing Then file.Text = answer
+            If answer IsNot Nothing AndAlso file Is Nothing AndAlso entry IsNot Nothing Then entry.Text = answer
+            button = controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "OK" Or b.Text = "Open" Or b.Text = "Yes")
         End If
-        If answer IsNot Nothing AndAlso file IsNot Nothing Then file.Text = answer
-        If answer IsNot Nothing AndAlso file Is Nothing AndAlso entry IsNot Nothing Then entry.Text = answer
-        buttons.First(Function(b) b.Text = "OK" Or b.Text = "Open" Or b.Text = "Yes").PerformClick()
+        ' A dialog with no such button, such as an error report, is closed.
+        If button Is Nothing Then dialog.Close() Else button.PerformClick()
     End Sub
 
     Private Function All(c As Control) As List(Of Control)

@@ -39,13 +39,30 @@ Public Class PageLinkTests
     Sub TitleLinksDoSavesThePageWithItsTitleLinks()
         Dim folder = Pages("titlelinks")
         Using f = Start()
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
+            Answer("<b>")
+            f.titlePlaceFinderToolStripMenuItem.PerformClick()
+            Assert.Equal("<b>", My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", ""))
             Answer(Typed(folder & "/page001.htm"))
             f.TitleLinksToolStripMenuItem.PerformClick()
             Assert.Equal("APPLICATION ACCOMPLISHED!", f.TextBox1.Text)
+            ' The finder just set is used; it is not asked for again.
+            Assert.Single(Seen, "link place sign: Title link place finder?")
         End Using
         Dim page = File.ReadAllText(folder & "/page/page001.htm")
         Assert.Contains("<option value=""#yerimleci0"">", page)
         Assert.Contains("<a name=""başa""></a>", page)
+    End Sub
+
+    <Fact>
+    Sub FilesRegulationsAndTitleLinksOptionsAreStoredAndRestored()
+        Using f = Start()
+            For Each item In {f.TotopToolStripMenuItem, f.TitleDeselectToolStripMenuItem, f.TablePageLinksToolStripMenuItem, f.TitleLinksMenuItem, f.LinkRegulationsToolStripMenuItem, f.HtmConvertToolStripMenuItem}
+                item.PerformClick()
+            Next
+        End Using
+        Using f = Reopen()
+            Assert.True(f.TotopToolStripMenuItem.Checked And f.TitleDeselectToolStripMenuItem.Checked And f.LinkRegulationsToolStripMenuItem.Checked And f.HtmConvertToolStripMenuItem.Checked)
+            Assert.False(f.TablePageLinksToolStripMenuItem.Checked Or f.TitleLinksMenuItem.Checked)
+        End Using
     End Sub
 End Class
