@@ -3,9 +3,7 @@ Public Class ConversionTests
     <Fact>
     Sub AltogetherConversionTurnsTurkishLettersToCyrillic()
         Using f = Start()
-            f.TextBox2.Text = "merhaba"
-            f.Button1.PerformClick()
-            Assert.Equal(vbCrLf & vbCrLf & "мeрхаба", f.TextBox1.Text)
+            Assert.Equal("мeрхаба", Converted(f, "merhaba"))
         End Using
     End Sub
 End Class

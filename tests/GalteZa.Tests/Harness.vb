@@ -48,6 +48,18 @@ Module Harness
         Next
     End Sub
 
+    ''' <summary>
+    ''' Altogether Conversion of one text into the emptied upper box, which receives it after a
+    ''' blank line; returns what follows that line.
+    ''' </summary>
+    Function Converted(f As Form1, text As String) As String
+        f.TextBox1.Clear()
+        f.TextBox2.Text = text
+        f.Button1.PerformClick()
+        Assert.StartsWith(vbCrLf & vbCrLf, f.TextBox1.Text)
+        Return f.TextBox1.Text.Substring(4)
+    End Function
+
     ''' <summary>A path as a user types it in the file dialog, with the backslashes the program splits at.</summary>
     Function Typed(path As String) As String
         Return path.Replace("/", "\")

@@ -5,9 +5,7 @@ Public Class HtmlTests
     <Fact>
     Sub AltogetherConversionConvertsOnlyTheTextOfAPage()
         Using f = Start()
-            f.TextBox2.Text = Page
-            f.Button1.PerformClick()
-            Assert.Equal(vbCrLf & vbCrLf & "<html><head><title>Мeрхаба</title></head><body><p class=""Ya"">мeрхаба <b>дюня</b> &nbsp; <ru>merhaba</ru></p><script>var ya=1;</script></body></html>", f.TextBox1.Text)
+            Assert.Equal("<html><head><title>Мeрхаба</title></head><body><p class=""Ya"">мeрхаба <b>дюня</b> &nbsp; <ru>merhaba</ru></p><script>var ya=1;</script></body></html>", Converted(f, Page))
             Assert.True(f.CheckBox1.Checked)
             Assert.StartsWith("GalteZa-CONVERTED:", f.TextBox5.Text)
         End Using

@@ -1,13 +1,5 @@
 ''' <summary>Job 8: the Controls menu's letter rules and options.</summary>
 Public Class MenuTests
-    ''' <summary>Altogether Conversion of one text, as the upper box receives it.</summary>
-    Private Function Converted(f As Form1, text As String) As String
-        f.TextBox1.Clear()
-        f.TextBox2.Text = text
-        f.Button1.PerformClick()
-        Return f.TextBox1.Text.Substring(4)
-    End Function
-
     <Fact>
     Sub YoItemTogglesTheYoRule()
         Using f = Start()

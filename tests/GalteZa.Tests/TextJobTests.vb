@@ -29,9 +29,7 @@ Public Class TextJobTests
             Assert.False(f.CheckBox2.Checked)
             ' Türk Harf, foreign: Я gives its foreign letter.
             f.CheckBox2.Checked = True
-            f.TextBox2.Text = "Я"
-            f.Button1.PerformClick()
-            Assert.Equal(vbCrLf & vbCrLf & "C", f.TextBox1.Text)
+            Assert.Equal("C", Converted(f, "Я"))
         End Using
     End Sub
 
@@ -50,10 +48,7 @@ Public Class TextJobTests
             f.CustomLetterToolStripMenuItem.PerformClick()
             f.RadioButton4.PerformClick()
             Assert.Equal("Kırım Harf", f.RadioButton1.Text)
-            f.TextBox1.Clear()
-            f.TextBox2.Text = "bal"
-            f.Button1.PerformClick()
-            Assert.Equal(vbCrLf & vbCrLf & "бäл", f.TextBox1.Text)
+            Assert.Equal("бäл", Converted(f, "bal"))
         End Using
     End Sub
 
