@@ -471,7 +471,7 @@ vbCrLf & vbCrLf & "You can stretch (enlarge) the textbox""chr(39)""es by double 
         Dim boşluk As String = InputBox("Insert edilecek harf veya String?", , "TAB ")
         If bu > 0 And boşluk <> "" Then
             ' Every occurrence is replaced.
-            strTabela = strTabela.Replace(Chr(bu), boşluk)
+            strTabela = strTabela.Replace(ChrW(bu), boşluk)
         Else
             MsgBox("Verilerde HATA var! Metin aynen kalıyor!")
         End If

@@ -152,6 +152,12 @@ Public Class TextJobTests
             f.TextConversionToolStripMenuItem.PerformClick()
             Assert.StartsWith("aTAB b" & vbCrLf & vbCrLf, f.TextBox1.Text)
             Assert.Contains("Altogether Conversion", f.TextBox1.Text)
+            ' Yes lists the codes; a code above 255, such as ğ's, is replaced too.
+            Clipboard.SetText("ağaç dağ")
+            Answer("Yes", "287", "g")
+            f.TextConversionToolStripMenuItem.PerformClick()
+            Assert.StartsWith(vbCrLf & "a 97" & vbCrLf & "ğ 287", f.TextBox1.Text)
+            Assert.Contains(vbCrLf & vbCrLf & "agaç dag" & vbCrLf & vbCrLf, f.TextBox1.Text)
             f.ActionsToolStripMenuItem.PerformClick()
             Assert.Contains("#Bölüm;", Seen.Last)
             f.AppStartUpToolStripMenuItem.PerformClick()
