@@ -124,6 +124,7 @@ Partial Public Class Form1
                         End If
 
                         If TXTfileExtension <> ".txt" Then
+                            RichTextBox2.SelectionLength = 0
                             Try
                                 If endFile > 0 Then
                                     RichTextBox2.SelectionStart = pos2

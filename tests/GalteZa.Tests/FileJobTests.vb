@@ -24,10 +24,13 @@ Public Class FileJobTests
             Answer(Typed(folder & "/kitap.rtf"), "2")
             f.FiledivisionToolStripMenuItem.PerformClick()
         End Using
-        ' Mono's RichTextBox gives the later pieces' selections empty, so only the first is checked.
         Assert.Contains("<b>bir" & vbLf & "</b>iki", File.ReadAllText(folder & "/kitap/kitap001.html"))
         Assert.Contains("\b bir", File.ReadAllText(folder & "/kitap/kitap001.rtf"))
         Assert.Contains("\b <b>bir", File.ReadAllText(folder & "/kitap/kitap001ht.rtf"))
+        ' The last piece, past where the previous selection would have run, is kept too.
+        For Each form In {".html", ".rtf", "ht.rtf", ".txt"}
+            Assert.Contains("uc", File.ReadAllText(folder & "/kitap/kitap002" & form))
+        Next
     End Sub
     ''' <summary>A folder of two pages and a window with only linkRegulations on among the filesRegulations options.</summary>
     Private Function LinkRules(name As String, ByRef f As Form1) As String
