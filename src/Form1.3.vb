@@ -275,14 +275,14 @@ Partial Public Class Form1
         If CheckBox2.Checked = True Then Exit Sub
         ' Only the length is compared, so the mirror stays in step only while characters are typed
         ' or deleted at the end of TextBox2. Any shrink removes one character from TextBox1, or
-        ' two after a line feed.
+        ' two after a line feed when TextBox1 ends with CrLf.
         If Len(TextBox2.Text) = uzunlukLong Then
             'uzunluk değişmezse hata gelir.
             Exit Sub
         ElseIf Len(TextBox2.Text) < uzunlukLong Then
             'backspace olmuş
             Try
-                If öncekiString = vbLf Then
+                If öncekiString = vbLf And TextBox1.Text.EndsWith(vbCrLf) Then
                     ' If TextBox1 is shorter than the count removed, Mid throws and TextBox1 is
                     ' left as it is.
                     TextBox1.Text = Mid(TextBox1.Text, 1, Len(TextBox1.Text) - 2) 'And textbox1 vbCrLf'yse 2 sil

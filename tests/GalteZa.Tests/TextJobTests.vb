@@ -11,6 +11,10 @@ Public Class TextJobTests
             Raise(f.TextBox2, "OnKeyDown", New KeyEventArgs(Keys.Return))
             Assert.Equal("яу", f.TextBox1.Text)
             Assert.Equal("yau", File.ReadAllText(Application.StartupPath & "/textbox2.txt"))
+            ' Backspace after Return takes only the mirrored line feed off the upper box.
+            f.TextBox2.AppendText(vbCrLf)
+            f.TextBox2.Text = "yau"
+            Assert.Equal("яу", f.TextBox1.Text)
             f.TextBox2.Text = "ya"
             Assert.Equal("я", f.TextBox1.Text)
         End Using
