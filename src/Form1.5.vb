@@ -12,7 +12,8 @@ Partial Public Class Form1
         Dim result As String = Nothing
 
 
-        ' When this option is off, the text comes back unchanged and no report is written.
+        ' The image section runs under "image address add", the sections after it under "link
+        ' address add". With both off, the text comes back unchanged and no report is written.
         If İmageAddressAddToolStripMenuItem.Checked = True Then
 
             '############## <img link
@@ -201,6 +202,9 @@ Partial Public Class Form1
 
             ' Blank lines separate the sections of the report.
             result += vbCrLf & vbCrLf
+        End If
+
+        If LinkAddressAddToolStripMenuItem.Checked = True Then
 
             '############## <d a href=
 

@@ -12,15 +12,30 @@ Public Class HtmlTests
     End Sub
 
     <Fact>
-    Sub HtmDocLinksAddTheHostToImageAddresses()
+    Sub HtmDocLinksAddTheHostToImageAndLinkAddresses()
+        Const Links As String = "<html><head></head><body><img src=""a.gif""><a href=""b.htm"">x</a></body></html>"
+        Const Image As String = "<img src=""http://www.example.org/a.gif"">"
+        Const Link As String = "<a href=""http://www.example.org/b.htm"">"
         Using f = Start()
             f.HtmDocLinksToolStripMenuItem.PerformClick()
-            Assert.True(f.İmageAddressAddToolStripMenuItem.Checked)
-            f.TextBox2.Text = "<html><head></head><body><img src=""a.gif""></body></html>"
+            Assert.True(f.İmageAddressAddToolStripMenuItem.Checked And f.LinkAddressAddToolStripMenuItem.Checked)
             Answer("www.example.org")
-            f.Button1.PerformClick()
-            Assert.Contains("<img src=""http://www.example.org/a.gif"">", f.TextBox1.Text)
+            Dim both = Converted(f, Links)
+            Assert.Contains(Image, both)
+            Assert.Contains(Link, both)
             Assert.Contains("host address", Seen.Last, StringComparison.OrdinalIgnoreCase)
+            ' Each item adds the host to its own addresses only.
+            f.LinkAddressAddToolStripMenuItem.PerformClick()
+            Answer("www.example.org")
+            Dim imageOnly = Converted(f, Links)
+            Assert.Contains(Image, imageOnly)
+            Assert.Contains("<a href=""b.htm"">", imageOnly)
+            f.LinkAddressAddToolStripMenuItem.PerformClick()
+            f.İmageAddressAddToolStripMenuItem.PerformClick()
+            Answer("www.example.org")
+            Dim linkOnly = Converted(f, Links)
+            Assert.Contains("<img src=""a.gif"">", linkOnly)
+            Assert.Contains(Link, linkOnly)
         End Using
     End Sub
 
