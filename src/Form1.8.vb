@@ -33,7 +33,7 @@ Partial Public Class Form1
 <TH COLSPAN = 3 ALIGN = CENTER>NAZMULA:</TH>
      </TR>
      <TR>
-<TD VALIGN = Top><b><big><i><br>&#BAŞLIKLAR;&###&Sayfalara_Linkler;</i></big></b></TD>
+<TD VALIGN = Top><b><big><i><br>&#BAŞLIKLAR;&###&Sayfalara_Linkler;&BAŞLIKLAR BURADA BİTİYOR;</i></big></b></TD>
 
 <TD COLSPAN = 3 VALIGN = Top><br>
 

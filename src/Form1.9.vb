@@ -76,6 +76,7 @@ Partial Public Class Form1
             Else
                 hedef = My.Computer.FileSystem.ReadAllText(Application.StartupPath + "\Hypertml_linkler.txt")
                 hedef = Replace(hedef, "&Başlik;", "Caprakla", 1, 1, CompareMethod.Text)  '30/01/2012 2098
+                hedef = Replace(hedef, "&Sayfa_link_satır_ek;", "", 1, 1)
                 My.Computer.FileSystem.WriteAllText(kat3 + "\linkler.html", hedef, False)
             End If
             'Baslikarasayfasi Control

@@ -36,6 +36,27 @@ Public Class PageLinkTests
     End Sub
 
     <Fact>
+    Sub FilesRegulationsTwoColumnListsThePagesHeadingsInLinkler()
+        Dim folder = Pages("twocolumn")
+        File.Delete(Application.StartupPath & "/Hypertml_Table1.txt")
+        Using f = Start()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
+            f.TableColumsToolStripComboBox.Text = "2 Column (Titles and Body)"
+            Answer(Typed(folder & "/page001.htm"), "1")
+            f.FilesRegulationsToolStripMenuItem.PerformClick()
+        End Using
+        Dim linkler = File.ReadAllText(folder & "/page/linkler.html")
+        For Each n In {"001", "002"}
+            Assert.Contains(">" & n & ":&nbsp;</a>", linkler)
+            Assert.Contains("target=mainFrame href=""page" & n & ".htm#yerimleci0""", linkler)
+        Next
+        ' No template placeholder or marker is left.
+        For Each name In {"linkler.html", "page001.htm", "page002.htm"}
+            Assert.DoesNotMatch("&(?!nbsp;)", File.ReadAllText(folder & "/page/" & name))
+        Next
+    End Sub
+
+    <Fact>
     Sub TitleLinksDoSavesThePageWithItsTitleLinks()
         Dim folder = Pages("titlelinks")
         Using f = Start()
