@@ -124,6 +124,7 @@ Partial Public Class Form1
                         End If
 
                         If TXTfileExtension <> ".txt" Then
+                            ' Mono empties a selection whose new start plus the old length runs past the end.
                             RichTextBox2.SelectionLength = 0
                             Try
                                 If endFile > 0 Then
