@@ -27,7 +27,7 @@ Partial Public Class Form1
                 Do
 
                     ' A rewrite is attempted only when "src=" comes before the tag's next ">".
-                    If InStr(aStart + 1, aString, "src=", CompareMethod.Text) < InStr(aStart + 1, aString, ">", CompareMethod.Text) Then
+                    If InStr(aStart + 1, aString, "src=", CompareMethod.Text) > 0 And InStr(aStart + 1, aString, "src=", CompareMethod.Text) < InStr(aStart + 1, aString, ">", CompareMethod.Text) Then
 
                         If HtmLinkAddBulmaToolStripMenuItem.Checked = True Then result += vbCrLf & "<img" & Mid(aString, aStart, 100)
                         aStart = InStr(aStart + 1, aString, "src=", CompareMethod.Text)
@@ -38,21 +38,25 @@ Partial Public Class Form1
                         If HtmLinkAddBulmaToolStripMenuItem.Checked = True Then result += vbCrLf & Mid(aString, aStart, 100)
 
                         If InStr(6, imgLinkName, " ", CompareMethod.Text) > 0 Then
-                            ' Cuts two characters before the first space after `src="`, which also
-                            ' drops the closing quote. Example: `src="a.gif" alt="x">` has its
-                            ' space at 12, so Mid(..., 1, 10) gives `src="a.gif`.
-                            imgLinkName = Mid(imgLinkName, 1, InStr(6, imgLinkName, " ", CompareMethod.Text) - 1 - 1)
+                            ' Cuts before the first space after `src=`, and a quoted value also
+                            ' drops its closing quote. Example: `src="a.gif" alt="x">` has its
+                            ' space at 12, so this gives `src="a.gif`; `src=a.gif alt="x">` gives
+                            ' `src=a.gif`.
+                            imgLinkName = Mid(imgLinkName, 1, InStr(6, imgLinkName, " ", CompareMethod.Text) - 1)
+                            If Mid(imgLinkName, 5, 1) = """" Then imgLinkName = Mid(imgLinkName, 1, Len(imgLinkName) - 1)
                         Else
-                            ' Without a space, the value ends two characters before ">", again
-                            ' without its closing quote: `src="a.gif">` also gives `src="a.gif`.
-                            imgLinkName = Mid(aString, aStart, InStr(aStart, aString, ">", CompareMethod.Text) - aStart - 1)
+                            ' Without a space, the value ends before ">", again without a closing
+                            ' quote or a self-closing "/": `src="a.gif">` also gives `src="a.gif`,
+                            ' and `src=a.gif>` gives `src=a.gif`.
+                            imgLinkName = Mid(aString, aStart, InStr(aStart, aString, ">", CompareMethod.Text) - aStart)
+                            If Mid(imgLinkName, 5, 1) = """" Or Mid(imgLinkName, Len(imgLinkName), 1) = "/" Then imgLinkName = Mid(imgLinkName, 1, Len(imgLinkName) - 1)
                         End If
 
                         ' Length of the old value, used by the splice to cut it out once the new
                         ' text is built.
                         imgLegth = Len(imgLinkName)
 
-                        If InStr(imgLinkName, "http://", CompareMethod.Text) = 0 Then
+                        If InStr(imgLinkName, "://", CompareMethod.Text) = 0 Then
 
                             ' Host is resolved once and then shared by all later sections of this
                             ' call.
@@ -104,7 +108,9 @@ Partial Public Class Form1
 
                                     End If
 
-                                    If Mid(imgLinkName, Len(imgLinkName), 1) = """" Then
+                                    ' A quoted value keeps its own closing quote; an unquoted one
+                                    ' gets quotes.
+                                    If Mid(imgLinkName, 5, 1) = """" Then
                                         imgLinkName = "rc=" & """" & "http://" & Host & aPath & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
                                     Else
 
@@ -112,10 +118,11 @@ Partial Public Class Form1
 
                                     End If
 
+                                    imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
+
                                     ' Keeps everything up to and including aStart, then resumes
-                                    ' one character past the old value. The original closing quote
-                                    ' is dropped in favour of the one the new text supplies.
-                                    aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
+                                    ' right after the old value, at its closing quote if it has one.
+                                    aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth)
 
                                     '-***************
 
@@ -140,7 +147,7 @@ Partial Public Class Form1
                                         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webPath", aPath)
 
                                     End If
-                                    If Mid(imgLinkName, Len(imgLinkName), 1) = """" Then
+                                    If Mid(imgLinkName, 5, 1) = """" Then
                                         imgLinkName = "src=" & """" & "http://" & Host & aPath & Mid(imgLinkName, InStr(imgLinkName, "./", CompareMethod.Text) + 1)
                                     Else
 
@@ -151,7 +158,7 @@ Partial Public Class Form1
                                     imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
 
                                     ' Replaces exactly imgLegth characters starting at aStart, the
-                                    ' whole "src=" included.
+                                    ' whole "src=" included; a quoted value's closing quote stays.
                                     aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLegth)
 
                                 Else
@@ -277,7 +284,7 @@ Partial Public Class Form1
 
                         imgLegth = Len(imgLinkName)
 
-                        If InStr(imgLinkName, "http://", CompareMethod.Text) = Nothing Then
+                        If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
                             If Host = Nothing Then
                                 ' Only a warning; processing goes on with an empty host.
@@ -302,14 +309,16 @@ Partial Public Class Form1
                                     If Mid(imgLinkName, Len(imgLinkName), 1) = """" Then
 
 
-                                        imgLinkName = "href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
+                                        imgLinkName = "ref=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
 
                                     Else
 
-                                        imgLinkName = "href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2) & """"
+                                        imgLinkName = "ref=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2) & """"
 
                                     End If
 
+                                    imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
+                                    ' The "h" at aStart is kept, so the new text starts with "ref=".
                                     aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
 
                                 ElseIf InStr(imgLinkName, "./", CompareMethod.Text) <> Nothing Then
@@ -332,7 +341,9 @@ Partial Public Class Form1
 
                                     End If
 
-                                    If Mid(imgLinkName, Len(imgLinkName), 1) = """" Then
+                                    ' A quoted value keeps its own closing quote, which the splice
+                                    ' below leaves in place.
+                                    If Mid(imgLinkName, 6, 1) = """" Then
                                         imgLinkName = "href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "./", CompareMethod.Text) + 1)
                                     Else
 
@@ -434,7 +445,7 @@ Partial Public Class Form1
 
                     imgLegth = Len(imgLinkName)
 
-                    If InStr(imgLinkName, "http://", CompareMethod.Text) = Nothing Then
+                    If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
                             If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
@@ -470,12 +481,13 @@ Partial Public Class Form1
                                 End If
                                 If Mid(imgLinkName, Len(imgLinkName), 1) = """" Then
 
-                                    imgLinkName = "a href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
+                                    imgLinkName = "ref=\" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
                                 Else
 
-                                    imgLinkName = "a href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2) & """"
+                                    imgLinkName = "ref=\" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2) & """"
                                 End If
 
+                                imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
                                 aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
 
                             Else
@@ -521,6 +533,7 @@ Partial Public Class Form1
                     ' aStart jumps to the next "href=" in the text, which lies in a later tag if
                     ' this one has none.
                     aStart = InStr(aStart + 1, aString, "href=", CompareMethod.Text)
+                    If aStart = 0 Then Exit Do
                     If HtmLinkAddBulmaToolStripMenuItem.Checked = True Then result += vbCrLf & Mid(aString, aStart, 100)
 
 
@@ -549,7 +562,7 @@ Partial Public Class Form1
                     imgLegth = Len(imgLinkName)
 
 
-                    If InStr(imgLinkName, "http://", CompareMethod.Text) = Nothing Then
+                    If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
                             If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
@@ -584,12 +597,13 @@ Partial Public Class Form1
 
                                 If Mid(imgLinkName, Len(imgLinkName), 1) = """" Then
 
-                                    imgLinkName = "a href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
+                                    imgLinkName = "ref=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
                                 Else
 
-                                    imgLinkName = "a href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2) & """"
+                                    imgLinkName = "ref=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2) & """"
                                 End If
 
+                                imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
                                 aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
                             Else
 
@@ -650,10 +664,11 @@ Partial Public Class Form1
 
                     ' aStart jumps to the next "action=", which may lie beyond this form tag.
                     aStart = InStr(aStart + 1, aString, "action=", CompareMethod.Text)
+                    If aStart = 0 Then Exit Do
                     If HtmLinkAddBulmaToolStripMenuItem.Checked = True Then result += vbCrLf & Mid(aString, aStart, 100)
 
 
-                    imgLinkName = Mid(aString, aStart, InStr(aStart, aString, ">", CompareMethod.Text) - aStart + 1)
+                    If InStr(aStart, aString, ">", CompareMethod.Text) > 0 Then imgLinkName = Mid(aString, aStart, InStr(aStart, aString, ">", CompareMethod.Text) - aStart + 1) Else imgLinkName = ""
 
                     If InStr(4, imgLinkName, " ", CompareMethod.Text) > 0 Then
                         ' Dropping the first character leaves "ction=...", because the splice
@@ -661,10 +676,10 @@ Partial Public Class Form1
                         imgLinkName = Mid(imgLinkName, 2, InStr(4, imgLinkName, " ", CompareMethod.Text) - 1 - 1)
 
 
-                    ElseIf InStr(aStart, aString, "/>", CompareMethod.Text) > 0 Then
+                    ElseIf InStr(aStart, aString, "/>", CompareMethod.Text) + 1 = InStr(aStart, aString, ">", CompareMethod.Text) Then
 
 
-                        ' For a self-closing tag, the value ends just before "/>".
+                        ' For a self-closing tag, the value ends just before its "/>".
                         imgLinkName = Mid(aString, aStart + 1, InStr(aStart, aString, "/>", CompareMethod.Text) - aStart - 1)
 
                     ElseIf InStr(aStart, aString, ">", CompareMethod.Text) > 0 Then
@@ -679,7 +694,7 @@ Partial Public Class Form1
                     imgLegth = Len(imgLinkName)
 
 
-                    If InStr(imgLinkName, "http://", CompareMethod.Text) = Nothing Then
+                    If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
                             If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
@@ -712,12 +727,13 @@ Partial Public Class Form1
                                 End If
 
                                 If Mid(imgLinkName, Len(imgLinkName), 1) = """" Then
-                                    imgLinkName = "a href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
+                                    imgLinkName = "ction=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
                                 Else
 
-                                    imgLinkName = "a href=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2) & """"
+                                    imgLinkName = "ction=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2) & """"
                                 End If
 
+                                imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
                                 aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
 
                             Else

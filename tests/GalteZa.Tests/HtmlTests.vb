@@ -40,6 +40,46 @@ Public Class HtmlTests
     End Sub
 
     <Fact>
+    Sub HtmDocLinksRewriteEachAddressInPlace()
+        Using f = Start()
+            f.HtmDocLinksToolStripMenuItem.PerformClick()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webHost", "www.example.org")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webPath", "/p")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webPath1", "/q")
+            Dim page = Converted(f, "<html><head><link rel=""stylesheet"" href=""../css/a.css"" type=""text/css""></head><body>" &
+                "<img src=""./i/a.gif"" alt=""x""><img src=b.gif alt=""y""><img src=e.gif><img src=""../i/c.gif""><img src=""https://cdn.example/d.gif"">" &
+                "<a href=""../x.htm"">x</a><a href=""./y.htm"">y</a><a href=""https://www.example.net/z.htm"">z</a>" &
+                "<form action=""../cgi/f.cgi"" method=""post""></form><script>link('href=\""../news/n.htm\"" target=_top');</script></body></html>")
+            For Each address In {"href=""http://www.example.org/q/css/a.css"" type", "src=""http://www.example.org/p/i/a.gif"" alt", "src=""http://www.example.org/b.gif"" alt", "src=""http://www.example.org/e.gif"">",
+                                 "src=""http://www.example.org/p/i/c.gif"">", "src=""https://cdn.example/d.gif"">", "<a href=""http://www.example.org/q/x.htm"">",
+                                 "<a href=""http://www.example.org/q/y.htm"">", "<a href=""https://www.example.net/z.htm"">",
+                                 "action=""http://www.example.org/q/cgi/f.cgi"" method", "href=\""http://www.example.org/q/news/n.htm\"" target"}
+                Assert.Contains(address, page)
+            Next
+            ' An empty image path is kept as its marker, which no address carries.
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webPath", "&#None;")
+            Assert.Contains("<img src=""http://www.example.org/i/c.gif"">", Converted(f, "<html><head></head><body><img src=""../i/c.gif""></body></html>"))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub HtmDocLinksPassOverTagsWithoutAnAddress()
+        Using f = Start(direction:=1)
+            f.HtmDocLinksToolStripMenuItem.PerformClick()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webHost", "www.example.org")
+            For Each tag In {"<img alt=""x"">", "<link rel=""icon"">", "<form method=""post""></form>"}
+                Assert.Contains(tag, Converted(f, "<html><head></head><body>" & tag & "</body></html>"))
+            Next
+            ' A form tag cut off before its ">" is reported.
+            Converted(f, "<html><head></head><body><form action=""f.cgi""")
+            Assert.StartsWith("Error: > can not be found!", Seen.Last)
+            ' The address of a form ends at its own ">", not at a later "/>".
+            Answer("www.example.org")
+            Assert.Contains("<form action=""http://www.example.org/f.cgi""><p>metin</p><br/>", Converted(f, "<html><head></head><body><form action=""/f.cgi""><p>metin</p><br/></form></body></html>"))
+        End Using
+    End Sub
+
+    <Fact>
     Sub FilesRegulationsWithCharConvertWritesConvertedCopies()
         Dim folder = NewFolder("charconvert")
         File.WriteAllText(folder & "/page001.htm", "<html><body><p>merhaba</p></body></html>")
