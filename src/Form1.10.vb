@@ -20,6 +20,8 @@ Partial Public Class Form1
             dosyaDIYOL = Mid(dosyaDIYOL, dosyaDIYOL.LastIndexOf("\") + 1)
             dosyaDIYOL = Trim(Mid(dosyaDIYOL, 1, dosyaDIYOL.Length - 3))
             sonuç = linkRegulations(sonuç, Trim(dosyaDIYOL))
+            ' The rules are being edited on the panel: the file is left as it is.
+            If sonuç = "&#Norralin;" Then Exit Sub
             dosyaDIYOL = MsgBox("Link regulated file to be replaced with the previous?", MsgBoxStyle.OkCancel)
             ' 1 is OK. The original file then holds only the link-regulated text, before page
             ' links and title links are added.
@@ -97,8 +99,8 @@ Partial Public Class Form1
         ' regulationNumber is a new local, so it is 0 here and this block runs on every call.
         If regulationNumber = 0 Then
             ' If HKEY_CURRENT_USER\GalteZaKey does not exist yet, GetValue returns Nothing instead
-            ' of the "1" default, and that converts to 0.
-            regulationNumber = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", "1")
+            ' of the "1" default, so "1" is put in its place.
+            regulationNumber = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", "1"), "1")
             If regulationNumber = 1 Then
                 If My.Computer.FileSystem.FileExists(Application.StartupPath & "\_CorrectionSabit.txt") Then
                     LineStr = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\_CorrectionSabit.txt").ToString
@@ -109,12 +111,12 @@ Partial Public Class Form1
                     ' and a one- or two-digit rule number still fit.
                     For Each line In LineStr.Split(Chr(13))
                         If line.ToString.Length > 1 Then
-                            If line.Substring(0, 6).Contains(": -") Then
+                            If Mid(line, 1, 6).Contains(": -") Then
                                 LineNum += 1
                                 ReDim Preserve regulationKey(LineNum)
                                 regulationKey(LineNum) = line.Substring(line.IndexOf(": -") + 3)
                                 lineFlg = 3
-                            ElseIf line.Substring(0, 5).Contains("   -") Then
+                            ElseIf Mid(line, 1, 5).Contains("   -") Then
                                 ReDim Preserve regulationTo(LineNum)
                                 regulationTo(LineNum) = line.Substring(line.IndexOf("   -") + 4)
                                 lineFlg = 4
@@ -140,7 +142,8 @@ Partial Public Class Form1
                 If My.Computer.FileSystem.FileExists(Application.StartupPath & "\_linkDüzeltme.txt") Then
                     TextBox2.Text = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\_linkDüzeltme.txt") & vbNewLine & vbNewLine & astring
                 End If
-                regulationNumber = Int(LineStr)
+                ' A non-numeric answer counts as 0.
+                regulationNumber = Int(Val(LineStr))
             End If
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", regulationNumber)
         End If

@@ -34,7 +34,7 @@ Partial Public Class Form1
             girişdeğişken = Mid(girişdeğişken, 1, imleçYeri) & "&###" & Mid(girişdeğişken, imleçYeri + 1)
         End If
 
-        If Not imleçYeri = InStr(girişdeğişken, "<a name=""başa""></a>", CompareMethod.Text) Then
+        If InStr(girişdeğişken, "<a name=""başa""></a>", CompareMethod.Text) = 0 Then
 
             ' The "başa" anchor is placed right after the opening body tag. Every back-to-top link
             ' built below points to it.
@@ -81,6 +81,9 @@ Partial Public Class Form1
             Else
                 koyuTr = "</u>"
             End If
+        Else
+            ' Any other finder, such as the style "bold;", is closed by the end tag of its element.
+            koyuTr = "</"
         End If
 
         brc = InStr(bulundu + 1, girişdeğişken, ">", 1)
@@ -115,8 +118,8 @@ Partial Public Class Form1
 
             If MessagesMenu.Checked Then MsgBox(Trim(Mid(girişdeğişken, brc + 1, InStr(brc + 1, girişdeğişken, "<", 1) - brc - 1)), MsgBoxStyle.OkCancel)
             ' Headings that are already marked are left alone, so a second run does not mark them
-            ' twice.
-            If InStr(başlık, "aaa#", CompareMethod.Text) > 0 Or InStr(başlık, "ccc#", CompareMethod.Text) > 0 Then
+            ' twice. "aa#" is also found inside "aaa#", so a heading refused in review stays refused.
+            If InStr(başlık, "aa#", CompareMethod.Text) > 0 Or InStr(başlık, "ccc#", CompareMethod.Text) > 0 Then
 
             ElseIf başlık.Length >= h Then
                 If Mid(başlık, 1, 2) = vbCrLf Then

@@ -243,10 +243,9 @@ Partial Public Class Form1
         bastarihSTR = Mid(bastarihtml, bastarihtml.LastIndexOf("\") + 2)
         ' The page number is the three characters just before the last dot of the file name. For
         ' "C:\docs\page007.html", bastarihSTR is "page007.html" and this yields "007"; names
-        ' without three digits there fall into the Catch below.
-        pageNumberSTR = Mid(bastarihSTR, bastarihSTR.LastIndexOf(".") - 2, 3)
-
+        ' without three digits there, or shorter than three characters, fall into the Catch below.
         Try
+            pageNumberSTR = Mid(bastarihSTR, bastarihSTR.LastIndexOf(".") - 2, 3)
             regulationNumber = Int(pageNumberSTR)
         Catch
             MsgBox("Page number of " & bastarihtml & " can not be found! " & "and page number assinged as " & "'1' ")
@@ -361,7 +360,7 @@ Partial Public Class Form1
         ' the <body tag; searching from 3 past "<body" skips its own letters.
         sıradakiLink = Mid(ReadTable, 1, InStr(ReadTable, "&gövde1;", CompareMethod.Text) - 1)
         curLength = InStr(aString, "<body", CompareMethod.Text)
-        curLength = InStr(curLength + 3, aString, ">", CompareMethod.Text)
+        If curLength > 0 Then curLength = InStr(curLength + 3, aString, ">", CompareMethod.Text)
         If curLength > 0 Then
             aString = Mid(aString, 1, curLength) & Chr(13) & Chr(10) & sıradakiLink & Mid(aString, curLength + 1)
         End If

@@ -75,6 +75,72 @@ Public Class PageLinkTests
     End Sub
 
     <Fact>
+    Sub TitleLinksDoMarksHeadingsWithTheDefaultFinder()
+        Dim folder = NewFolder("stylefinder")
+        File.WriteAllText(folder & "/page001.htm", "<html><head><title>Sayfa</title></head><body><p><span style=""font-weight:bold;"">Başlık 001</span></p><p>metin</p></body></html>")
+        Using f = Start()
+            f.TablePageLinksToolStripMenuItem.PerformClick()
+            Answer(Typed(folder & "/page001.htm"))
+            f.TitleLinksToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Contains("<option value=""#yerimleci0"">Başlık 001</option>", File.ReadAllText(folder & "/page/page001.htm"))
+    End Sub
+
+    <Fact>
+    Sub TitleLinksDoKeepsAHeadingRefusedInReview()
+        Dim folder = NewFolder("review")
+        File.WriteAllText(folder & "/page001.htm", "<html><head><title>Sayfa</title></head><body><p><b>Başlık 001</b></p><p><b>Başlık 002</b></p></body></html>")
+        Using f = Start()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
+            f.TablePageLinksToolStripMenuItem.PerformClick()
+            f.TitleDeselectToolStripMenuItem.PerformClick()
+            ' The review marks the first heading weakly (No) and the second fully (Yes).
+            Answer(Typed(folder & "/page001.htm"), Nothing, Nothing, "No", "Yes")
+            f.TitleLinksToolStripMenuItem.PerformClick()
+            f.TitleDeselectToolStripMenuItem.PerformClick()
+            Answer(Typed(folder & "/page/page001.htm"))
+            f.TitleLinksToolStripMenuItem.PerformClick()
+        End Using
+        Dim page = File.ReadAllText(folder & "/page/page/page001.htm")
+        Assert.Contains("<option value=""#yerimleci0"">Başlık 002</option>", page)
+        Assert.DoesNotContain("Başlık 001</option>", page)
+    End Sub
+
+    <Fact>
+    Sub TitleLinksDoLeavesThePageWhileTheLinkRulesAreEdited()
+        Dim folder = Pages("titlerules")
+        Dim original = File.ReadAllText(folder & "/page001.htm")
+        Using f = Start()
+            f.LinkRegulationsToolStripMenuItem.PerformClick()
+            f.MessagesMenu.PerformClick()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", "2")
+            ' Yes to renewing the rules opens the panel for them.
+            Answer(Typed(folder & "/page001.htm"), "2", "Yes")
+            f.TitleLinksToolStripMenuItem.PerformClick()
+            Assert.True(f.Panel2.Visible)
+            Assert.StartsWith("2/1: FILE REGULATIONS:", f.Label2.Text)
+        End Using
+        Assert.Equal(original, File.ReadAllText(folder & "/page001.htm"))
+        Assert.False(File.Exists(folder & "/page/page001.htm"))
+    End Sub
+
+    <Fact>
+    Sub TitleLinksDoOnAPageWithoutANumber()
+        Dim folder = NewFolder("nonumber")
+        File.WriteAllText(folder & "/ab.htm", "<html><head><title>Sayfa</title></head><body><p><b>Başlık</b></p></body></html>")
+        Using f = Start()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
+            Answer(Typed(folder & "/ab.htm"))
+            f.TitleLinksToolStripMenuItem.PerformClick()
+            Assert.Contains(Seen, Function(m) m.StartsWith("Page number of "))
+            Assert.Equal("APPLICATION ACCOMPLISHED!", f.TextBox1.Text)
+        End Using
+        ' The page gets the table as page 001, and its title links; it is saved in its own folder.
+        Dim page = File.ReadAllText(folder & "/ab.htm")
+        Assert.Matches("(?s)<TABLE.*>001<.*yerimleci0", page)
+    End Sub
+
+    <Fact>
     Sub FilesRegulationsAndTitleLinksOptionsAreStoredAndRestored()
         Using f = Start()
             For Each item In {f.TotopToolStripMenuItem, f.TitleDeselectToolStripMenuItem, f.TablePageLinksToolStripMenuItem, f.TitleLinksMenuItem, f.LinkRegulationsToolStripMenuItem, f.HtmConvertToolStripMenuItem}
