@@ -486,8 +486,9 @@ vbCrLf & vbCrLf & "You can stretch (enlarge) the textbox""chr(39)""es by double 
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Dim yo As Object = OpenFileDialog1.FileName
-        ' _CorrectionStr.txt is read from the folder of the last file chosen in OpenFileDialog1.
-        yo = Mid(yo, 1, InStrRev(yo, "\") - 1)
+        ' _CorrectionStr.txt is read from the folder of the last file chosen in OpenFileDialog1,
+        ' or, for a name without a folder, from the program's folder, where the run writes it.
+        If InStrRev(yo, "\") > 0 Then yo = Mid(yo, 1, InStrRev(yo, "\") - 1) Else yo = Application.StartupPath
         Dim text1 As String = My.Computer.FileSystem.ReadAllText(yo & "\_CorrectionStr.txt")
         ' Each rule begins with ": -"; its search text runs to "   -" and its replacement follows.
         Dim instr1 As Integer = InStr(1, text1, ": -", CompareMethod.Text)
@@ -527,7 +528,8 @@ vbCrLf & vbCrLf & "You can stretch (enlarge) the textbox""chr(39)""es by double 
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & sayaç, aranan)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & sayaç, sonuç)
             sayaç += 1
-            MsgBox(sayaç & ":    " & instr2 & "  " & instr3 & "  " & instr1 & " : " & text1.Length & vbCrLf & aranan & vbCrLf & vbCrLf & sonuç & vbCrLf & vbCrLf & Asc(Mid(aranan, 1, 1)) & "     " & Asc(Mid(aranan, aranan.Length, 1)) & vbCrLf & vbCrLf & Asc(Mid(sonuç, 1, 1)) & "     " & Asc(Mid(sonuç, sonuç.Length, 1)))
+            ' An empty text has no first or last character to show.
+            If aranan <> "" And sonuç <> "" Then MsgBox(sayaç & ":    " & instr2 & "  " & instr3 & "  " & instr1 & " : " & text1.Length & vbCrLf & aranan & vbCrLf & vbCrLf & sonuç & vbCrLf & vbCrLf & Asc(Mid(aranan, 1, 1)) & "     " & Asc(Mid(aranan, aranan.Length, 1)) & vbCrLf & vbCrLf & Asc(Mid(sonuç, 1, 1)) & "     " & Asc(Mid(sonuç, sonuç.Length, 1)))
         Loop
         Label2.Text = sayaç & "/" & 1 & ": FILE REGULATIONS: Save number?" & 1
         ' Rule 0 is shown for editing.

@@ -5,7 +5,7 @@ Partial Public Class Form1
         Dim stra1, stra2, stra3, kaynak, hedef, hedefYol, uzanti, katlogdizin, ba, kat4 As String
         Dim linkAll As String = ""
         Dim kznk, dznk As Long
-        Dim bbb As String
+        Dim bbb, yeniAd As String
         Dim gecici As String = ""
         Dim t As String = ""
         Dim kllar(0) As String
@@ -136,9 +136,9 @@ Partial Public Class Form1
                     ' file's original beside the result.
                     stra2 = hedef
                     If HtmConvertToolStripMenuItem.Checked Then
-                        ' Only extensions other than htm and html go through the per-character
-                        ' mapping. htm and html go through functionHtmDocumentDüzenleme.
-                        If uzanti <> "htm" And uzanti <> "html" Then
+                        ' Only extensions other than htm and html, in any case, go through the
+                        ' per-character mapping. htm and html go through functionHtmDocumentDüzenleme.
+                        If LCase(uzanti) <> "htm" And LCase(uzanti) <> "html" Then
                             hedef = harfDüzeltme(hedef, "evet")
                             kat4 = Nothing
                             ' On an error kat4 keeps only the characters converted so far, and
@@ -284,19 +284,19 @@ Partial Public Class Form1
                     MsgBox(TextBox2.Text)
                 End If
                 If Me.RenameFilesToolStripMenuItem.Checked Then
-                    ' RenameFile takes the new name only, not a path, so hedefYol here holds just
-                    ' the file name.
-                    hedefYol = Mid(foundFile, InStrRev(foundFile, "\") + 1)
+                    ' RenameFile takes the new name only, not a path, so yeniAd holds just the file
+                    ' name; hedefYol keeps the output path for the link pages after the loop.
+                    yeniAd = Mid(foundFile, InStrRev(foundFile, "\") + 1)
                     ' The old and new name parts are asked for only at the first file and are
                     ' reused for all following files. The replacement is case-sensitive. An empty
                     ' answer stops the loop, but the steps after it still run.
                     If stra3 = "" Then
-                        stra1 = InputBox("Enter current name section, to be replaced with New", "Current Name Section", hedefYol)
+                        stra1 = InputBox("Enter current name section, to be replaced with New", "Current Name Section", yeniAd)
                         If stra1 = "" Then
                             MsgBox("Current name section not Entered!, control Menu's once more than Try again from the beginning..")
                             Exit For
                         Else
-                            stra3 = InputBox("Enter new name section", "New Name Section", hedefYol)
+                            stra3 = InputBox("Enter new name section", "New Name Section", yeniAd)
                             If stra3 = "" Then
                                 MsgBox("New name section not Entered!, control Menu's once more than Try again from the beginning..")
                                 Exit For
@@ -304,13 +304,13 @@ Partial Public Class Form1
                         End If
                     End If
                     If stra1 <> "" And stra3 <> "" Then
-                        hedefYol = Replace(hedefYol, stra1, stra3, 1, -1, CompareMethod.Binary)
+                        yeniAd = Replace(yeniAd, stra1, stra3, 1, -1, CompareMethod.Binary)
                     Else
                         MsgBox("File Name can not be changed!")
                     End If
 
                     Try
-                        My.Computer.FileSystem.RenameFile(foundFile, hedefYol)
+                        My.Computer.FileSystem.RenameFile(foundFile, yeniAd)
 
                     Catch
                         MsgBox(foundFile & " is stayed as before!")

@@ -124,6 +124,64 @@ Public Class FileJobTests
     End Sub
 
     <Fact>
+    Sub RenameFilesWithTablePageLinksStillFillsLinkler()
+        Dim folder = NewFolder("renamelinks")
+        For Each n In {"001", "002"}
+            File.WriteAllText(folder & "/page" & n & ".htm", "<html><head><title>Sayfa</title></head><body><p><b>Başlık " & n & "</b></p><p>metin</p></body></html>")
+        Next
+        File.Delete(Application.StartupPath & "/Hypertml_Table1.txt")
+        Using f = Start()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
+            f.TableColumsToolStripComboBox.Text = "2 Column (Titles and Body)"
+            f.RenameFilesToolStripMenuItem.PerformClick()
+            Answer(Typed(folder & "/page001.htm"), "1", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "page", "sayfa")
+            f.FilesRegulationsToolStripMenuItem.PerformClick()
+        End Using
+        Assert.True(File.Exists(folder & "/sayfa002.htm"))
+        Assert.Contains("target=mainFrame href=""page002.htm#yerimleci0""", File.ReadAllText(folder & "/page/linkler.html"))
+    End Sub
+
+    <Fact>
+    Sub LinkRegulationsWithOneRuleAndAConstantRulesFile()
+        Dim f As Form1 = Nothing
+        Dim folder = LinkRules("onerule", f)
+        Using f
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", "1")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan", "eski.htm")
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç", "yeni.htm")
+            ' A short line in the constant rules file is read as part of its rule.
+            File.WriteAllText(Application.StartupPath & "/_CorrectionSabit.txt", "1: -eski.htm" & vbCr & "ab" & vbCr & "   -yeni.htm")
+            ' The single unnumbered rule is offered for each file and kept.
+            Answer(Typed(folder & "/page001.htm"), "htm")
+            Try
+                f.FilesRegulationsToolStripMenuItem.PerformClick()
+            Finally
+                File.Delete(Application.StartupPath & "/_CorrectionSabit.txt")
+            End Try
+            Assert.EndsWith("JOB ACCOMPLISHED!", f.TextBox1.Text)
+        End Using
+        Assert.Equal("<html><body><a href=""yeni.htm"">bir</a></body></html>", File.ReadAllText(folder & "/page/page001.htm"))
+    End Sub
+
+    <Fact>
+    Sub DoldurReadsTheRulesBesideTheProgramForAPathWithoutBackslashes()
+        File.WriteAllText(Application.StartupPath & "/_CorrectionStr.txt", "Previous Saved HTML Document Regulations:" & vbCrLf &
+                          "1: -" & vbCrLf & "   -boş" & vbCrLf & "2: -eski.htm" & vbCrLf & "   -yeni.htm")
+        Dim folder = NewFolder("doldur")
+        File.WriteAllText(folder & "/a.htm", "<a href=""eski.htm"">x</a>")
+        Using f = Start()
+            Answer("No", folder & "/a.htm")
+            f.LinkDüzeltmeToolStripMenuItem.PerformClick()
+            ' A rule with an empty search text is read too.
+            f.Button10.PerformClick()
+            Assert.StartsWith("2/1: FILE REGULATIONS:", f.Label2.Text)
+            Assert.Equal("boş", f.TextBox4.Text)
+            Assert.Equal("yeni.htm", My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç1", ""))
+        End Using
+        File.Delete(Application.StartupPath & "/_CorrectionStr.txt")
+    End Sub
+
+    <Fact>
     Sub WebSitesPresetsSetTheOptions()
         Using f = Start(direction:=1)
             f.WebSiteToolStripComboBox.Text = "Kamatur"

@@ -94,5 +94,13 @@ Public Class HtmlTests
         End Using
         Assert.Equal("<html><body><p>мeрхаба</p></body></html>", File.ReadAllText(folder & "/page/page001.htm"))
         Assert.Equal("<html><body><p>дюня</p></body></html>", File.ReadAllText(folder & "/page/page002.htm"))
+        ' An upper-case extension is an HTML page too.
+        folder = NewFolder("charconvertupper")
+        File.WriteAllText(folder & "/page001.HTM", "<html><body><p>merhaba</p></body></html>")
+        Using f = Reopen()
+            Answer(Typed(folder & "/page001.HTM"))
+            f.FilesRegulationsToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("<html><body><p>мeрхаба</p></body></html>", File.ReadAllText(folder & "/page/page001.HTM"))
     End Sub
 End Class
