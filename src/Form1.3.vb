@@ -223,7 +223,7 @@ Partial Public Class Form1
                 "/т,t,+" &
                 "/ь,ь,ğ" &
                 "/б,b,+" &
-                "/ю,ü,?" &
+                "/ю,ü,+" &
                 "/"
             End If
             Dim iA As Integer
@@ -479,7 +479,8 @@ Partial Public Class Form1
                 ' 1 is DialogResult.OK.
                 Case 1 'buttonların sayısına göre dönüş
                     'ok oldu ise file save sy
-                    iString = Mid(iString, 1, InStr(iString, "TrRs = ", CompareMethod.Text) - 1)
+                    ' The summary from "TrRs = " on is not saved; text without it is saved whole.
+                    If InStr(iString, "TrRs = ", CompareMethod.Text) > 0 Then iString = Mid(iString, 1, InStr(iString, "TrRs = ", CompareMethod.Text) - 1)
                     If RadioButton2.Checked = True Then
                         My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\türkçeRus1.txt", iString, False)
                     Else

@@ -15,7 +15,10 @@ Partial Public Class Form1
                     source = TextBox2.Text
                     kayd = ""
                 Else
-                    OpenFileDialog1.ShowDialog()
+                    If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+                        MsgBox("File regulation cancelled!")
+                        Exit Sub
+                    End If
                     source = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.UTF8)
                 End If
             Else
@@ -33,8 +36,13 @@ Partial Public Class Form1
                         Exit Sub
                     End If
                     ' CopyFile without an overwrite flag throws if the target exists, including
-                    ' when the suggested source path is accepted unchanged.
-                    My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, oldvar)
+                    ' when the suggested source path is accepted unchanged; nothing is copied then.
+                    Try
+                        My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, oldvar)
+                    Catch ex As Exception
+                        MsgBox("File not copied! " & ex.Message)
+                        Exit Sub
+                    End Try
                     oldvar = ""
                     TextBox1.Text = "APPLICATION ACCOMPLISHED!"
                     Exit Sub
@@ -54,6 +62,7 @@ Partial Public Class Form1
                 ' search and replace texts back from TextBox3 and TextBox4.
                 Panel2.Visible = True
                 TextBox3.Text = oldvar
+                TextBox4.Text = replacevar
                 ' CR and LF become visible markers so multi-line text fits a single-line InputBox;
                 ' for example "a" & CR & LF & "b" becomes "a *carriageReturn;  *lineFeed; b".
                 oldvar = Replace(oldvar, Chr(13), " *carriageReturn; ")
@@ -233,8 +242,10 @@ Partial Public Class Form1
     Private Sub FiledivisionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FiledivisionToolStripMenuItem.Click
         Dim Selcnt As String
         CheckBox2.Checked = True
-        Call fileDivision()
-        Selcnt = MsgBox("IS THERE ANY MORE FILE?", vbDefaultButton2 + vbYesNo)
+        Do
+            Call fileDivision()
+            Selcnt = MsgBox("IS THERE ANY MORE FILE?", vbDefaultButton2 + vbYesNo)
+        Loop While Selcnt = vbYes
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click

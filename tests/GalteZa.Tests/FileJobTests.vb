@@ -5,7 +5,7 @@ Public Class FileJobTests
         Dim folder = NewFolder("division")
         File.WriteAllText(folder & "/kitap.txt", "s1" & vbLf & "s2" & vbLf & "s3" & vbLf & "s4" & vbLf & "s5" & vbLf)
         Using f = Start()
-            Answer(Typed(folder & "/kitap.txt"), "2")
+            Answer(Typed(folder & "/kitap.txt"), "2", Nothing, Nothing, Nothing, Nothing, "No")
             f.FiledivisionToolStripMenuItem.PerformClick()
         End Using
         Dim first = File.ReadAllText(folder & "/kitap/kitap001.html")
@@ -21,7 +21,7 @@ Public Class FileJobTests
         Dim folder = NewFolder("divisionrtf")
         File.WriteAllText(folder & "/kitap.rtf", "{\rtf1\ansi {\b bir}\par iki\par uc\par}")
         Using f = Start()
-            Answer(Typed(folder & "/kitap.rtf"), "2")
+            Answer(Typed(folder & "/kitap.rtf"), "2", Nothing, Nothing, Nothing, Nothing, "No")
             f.FiledivisionToolStripMenuItem.PerformClick()
         End Using
         Assert.Contains("<b>bir" & vbLf & "</b>iki", File.ReadAllText(folder & "/kitap/kitap001.html"))

@@ -31,9 +31,10 @@ Public Class TextJobTests
         Using f = Reopen()
             Assert.True(f.RadioButton1.Checked And f.RadioButton3.Checked And f.RadioButton5.Checked)
             Assert.False(f.CheckBox2.Checked)
-            ' Türk Harf, foreign: Я gives its foreign letter.
+            ' Türk Harf, foreign: Я gives its foreign letter, and ю, whose foreign letter is its
+            ' local one, gives ü.
             f.CheckBox2.Checked = True
-            Assert.Equal("C", Converted(f, "Я"))
+            Assert.Equal("Cü", Converted(f, "Яю"))
         End Using
     End Sub
 
@@ -53,6 +54,13 @@ Public Class TextJobTests
             f.RadioButton4.PerformClick()
             Assert.Equal("Kırım Harf", f.RadioButton1.Text)
             Assert.Equal("бäл", Converted(f, "bal"))
+            ' Without its summary line the table is saved whole.
+            f.Button2.PerformClick()
+            f.TextBox1.Text = f.TextBox1.Text.Substring(0, f.TextBox1.Text.IndexOf("TrRs = "))
+            Answer("OK", "OK")
+            f.Button2.PerformClick()
+            Assert.Equal("New Custom correspondence files Saved!", Seen.Last)
+            Assert.Contains("-a,ä,+", File.ReadAllText(Application.StartupPath & "/türkçeRus1.txt"))
         End Using
     End Sub
 
@@ -112,6 +120,15 @@ Public Class TextJobTests
             Assert.Equal("APPLICATION ACCOMPLISHED!", f.TextBox1.Text)
         End Using
         Assert.Equal("<a href=""eski.htm"">x</a>", File.ReadAllText(folder & "/b.htm"))
+        ' Copying onto an existing file, such as the suggested source itself, copies nothing.
+        File.WriteAllText(folder & "/b.htm", "b")
+        Using f = Start()
+            Answer("Yes", Typed(folder & "/a.htm"), Typed(folder & "/b.htm"))
+            f.LinkDüzeltmeToolStripMenuItem.PerformClick()
+            Assert.StartsWith("File not copied!", Seen.Last)
+            Assert.Equal("", f.TextBox1.Text)
+        End Using
+        Assert.Equal("b", File.ReadAllText(folder & "/b.htm"))
     End Sub
 
     <Fact>
