@@ -230,6 +230,7 @@ Partial Public Class Form1
                                         Case Else
                                             pos1 = InStr(pos1 + 1, fileExtension, "\pard\q", CompareMethod.Text)
                                             If pos1 > 0 Then
+                                                alignment = Mid(fileExtension, pos1 + "\pard".Length, 3)
                                                 pos2 = 1
                                             Else
                                                 pos2 = 0
@@ -316,12 +317,14 @@ Partial Public Class Form1
                     Loop While endFile > 0
                 Else 'If lineNumber > 0 Then
                     changes1 = RichTextBox2.Rtf
-                    ' \b0 must be replaced before \b. Otherwise "\b0" would become "^\cf10".
+                    ' \b0 must be replaced before \b. Otherwise "\b0" would become "^\cf10". A control
+                    ' word ends in a space or a backslash, so words such as "\blue" stay as they are.
                     changes1 = Replace(changes1, "\b0", "^\cf0", 1, -1, CompareMethod.Text)
-                    changes1 = Replace(changes1, "\b", "^\cf1", 1, -1, CompareMethod.Text)
+                    changes1 = Replace(changes1, "\b ", "^\cf1 ", 1, -1, CompareMethod.Text)
+                    changes1 = Replace(changes1, "\b\", "^\cf1\", 1, -1, CompareMethod.Text)
                     RichTextBox1.Rtf = changes1
                     fileExtension = Me.RichTextBox1.Text
-                    Me.RichTextBox1.SaveFile(allChars1 & "Degisen.rtf", RichTextBoxStreamType.RichText)
+                    Me.RichTextBox1.SaveFile(allChars1 & "\Degisen.rtf", RichTextBoxStreamType.RichText)
 
                 End If 'If lineNumber > 0 Then
 

@@ -46,7 +46,10 @@ Partial Public Class Form1
             ' "\trowd" is handled before "\row". "\row" cannot match inside "\trowd", because
             ' there a "t" follows the backslash.
             repStr = Replace(repStr, "\trowd", "<br><br>\trowd", 1, -1, CompareMethod.Text)
-            repStr = Replace(repStr, "\cell", "&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;\cell", 1, -1, CompareMethod.Text)
+            ' "\cellx" in the row header is not a cell end, so only "\cell" ending in a space or
+            ' backslash is taken.
+            repStr = Replace(repStr, "\cell ", "&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;\cell ", 1, -1, CompareMethod.Text)
+            repStr = Replace(repStr, "\cell\", "&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;\cell\", 1, -1, CompareMethod.Text)
             repStr = Replace(repStr, "\row", "<br>\row", 1, -1, CompareMethod.Text)
 
             repStr = Replace(repStr, "{\pict\", "RESIM<img src=""../resimler/" & klasör & "_sayı.jpg"" />{\pict\", 1, -1, CompareMethod.Text) '_sayı
@@ -142,7 +145,10 @@ Partial Public Class Form1
                         ' The last table entry that is exactly FF0000 wins. Text in that colour is
                         ' treated as Russian and wrapped in <ru></ru> below.
                         If colorsayı = "FF0000" Then ilkayıt = bold2
-                        repStr = Replace(repStr, "\cf" & bold2, "\cf" & bold2 & " <font color=""#" & colorsayı & """ />", 1, -1, CompareMethod.Text)
+                        ' The control word ends in a space or a backslash, so "\cf1" does not take
+                        ' "\cf10". Every use of the colour then reads "\cfN <font".
+                        repStr = Replace(repStr, "\cf" & bold2 & " ", "\cf" & bold2 & " <font color=""#" & colorsayı & """ /> ", 1, -1, CompareMethod.Text)
+                        repStr = Replace(repStr, "\cf" & bold2 & "\", "\cf" & bold2 & " <font color=""#" & colorsayı & """ />\", 1, -1, CompareMethod.Text)
                     Next
                 Else
                     MsgBox("Color can not be found!")
@@ -151,14 +157,14 @@ Partial Public Class Form1
                 ' Each use of the red colour gets "<ru>" before it. "</ru>" goes before the next
                 ' "\cf" of any colour, so a red passage ends where the colour next changes.
                 If ilkayıt > 0 Then
-                    repStr = Replace(repStr, "\cf" & ilkayıt, "<ru>" & "\cf" & ilkayıt, 1, -1, CompareMethod.Text)
+                    repStr = Replace(repStr, "\cf" & ilkayıt & " ", "<ru>" & "\cf" & ilkayıt & " ", 1, -1, CompareMethod.Text)
                     Application.DoEvents()
-                    bold1 = InStr(repStr, "\cf" & ilkayıt, CompareMethod.Text)
+                    bold1 = InStr(repStr, "\cf" & ilkayıt & " ", CompareMethod.Text)
                     While bold1 > 0
                         bold1 = InStr(bold1 + 1, repStr, "\cf", CompareMethod.Text)
                         If bold1 > 0 Then
                             repStr = Mid(repStr, 1, bold1 - 1) & "</ru>" & Mid(repStr, bold1)
-                            bold1 = InStr(bold1 + 1 + Len("</ru>"), repStr, "\cf" & ilkayıt, CompareMethod.Text)
+                            bold1 = InStr(bold1 + 1 + Len("</ru>"), repStr, "\cf" & ilkayıt & " ", CompareMethod.Text)
                         End If
                     End While
                 End If
@@ -332,6 +338,7 @@ Partial Public Class Form1
         End If
         Exit Sub
 yok:
+        FileClose(6)
         MsgBox("Error at proSearch")
     End Sub
 
@@ -373,7 +380,8 @@ yok:
             Label1.Text = "Occurence: " & sayı & vbCrLf & _
             "CharIndex: " & search_.başlangıç & " / " & TextBox1.TextLength & vbCrLf & _
             "Percentage: % " & Mid(Str(search_.başlangıç / TextBox1.TextLength * 100), 1, InStr(Str(search_.başlangıç / TextBox1.TextLength * 100), ".") + 3) & vbCrLf & TextBox1.GetPositionFromCharIndex(TextBox1.GetFirstCharIndexOfCurrentLine).ToString
-            ProgressBar1.Maximum = TextBox1.TextLength - 1   '//Sets the highest value for a ProgressBar control.
+            ' A hit past the end of a text shortened since the search fills the bar.
+            ProgressBar1.Maximum = Math.Max(TextBox1.TextLength - 1, search_.başlangıç)   '//Sets the highest value for a ProgressBar control.
             ProgressBar1.Value = search_.başlangıç
             TextBox1.ScrollToCaret()
         Else
@@ -382,7 +390,7 @@ yok:
             Label1.Text = "Occurence: " & sayı & vbCrLf & _
             "CharIndex: " & search_.başlangıç & " / " & TextBox2.TextLength & vbCrLf & _
             "Percentage: % " & Mid(Str(search_.başlangıç / TextBox2.TextLength * 100), 1, InStr(Str(search_.başlangıç / TextBox2.TextLength * 100), ".") + 3) & vbCrLf & TextBox2.GetPositionFromCharIndex(TextBox2.GetFirstCharIndexOfCurrentLine).ToString
-            ProgressBar1.Maximum = TextBox2.TextLength - 1   '//Sets the highest value for a ProgressBar control.
+            ProgressBar1.Maximum = Math.Max(TextBox2.TextLength - 1, search_.başlangıç)   '//Sets the highest value for a ProgressBar control.
             ProgressBar1.Value = search_.başlangıç
             TextBox2.ScrollToCaret()
         End If

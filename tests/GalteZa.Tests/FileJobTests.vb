@@ -31,6 +31,15 @@ Public Class FileJobTests
         For Each form In {".html", ".rtf", "ht.rtf", ".txt"}
             Assert.Contains("uc", File.ReadAllText(folder & "/kitap/kitap002" & form))
         Next
+        ' A line count of 0 marks bold with colour 1 in Degisen.rtf; the colour table stays whole.
+        File.WriteAllText(folder & "/kitap.rtf", "{\rtf1\ansi{\colortbl ;\red0\green0\blue255;}\cf1 mavi\cf0  {\b kalin} metin\par}")
+        Using f = Start()
+            Answer(Typed(folder & "/kitap.rtf"), "0", Nothing, Nothing, Nothing, "No")
+            f.FiledivisionToolStripMenuItem.PerformClick()
+        End Using
+        Dim marked = File.ReadAllText(folder & "/kitap/Degisen.rtf")
+        Assert.Contains("\red0\green0\blue255;", marked)
+        Assert.Contains("^\cf1 kalin^\cf0", marked)
     End Sub
     ''' <summary>A folder of two pages and a window with only linkRegulations on among the filesRegulations options.</summary>
     Private Function LinkRules(name As String, ByRef f As Form1) As String

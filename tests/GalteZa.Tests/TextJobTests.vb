@@ -100,6 +100,9 @@ Public Class TextJobTests
             Assert.Equal(8, f.TextBox2.SelectionStart)
             Raise(f.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.F12))
             Assert.Equal(15, f.TextBox2.SelectionStart)
+            ' F12 after the box is emptied steps on, and the hits' file is free for the next search.
+            f.TextBox2.Clear()
+            Raise(f.TextBox2, "OnKeyDown", New KeyEventArgs(Keys.F12))
             f.TextBox1.Text = "iki"
             Answer("iki")
             Raise(f.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.F))
