@@ -133,24 +133,6 @@ Public Class FileJobTests
     End Sub
 
     <Fact>
-    Sub RenameFilesWithTablePageLinksStillFillsLinkler()
-        Dim folder = NewFolder("renamelinks")
-        For Each n In {"001", "002"}
-            File.WriteAllText(folder & "/page" & n & ".htm", "<html><head><title>Sayfa</title></head><body><p><b>Başlık " & n & "</b></p><p>metin</p></body></html>")
-        Next
-        File.Delete(Application.StartupPath & "/Hypertml_Table1.txt")
-        Using f = Start()
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
-            f.TableColumsToolStripComboBox.Text = "2 Column (Titles and Body)"
-            f.RenameFilesToolStripMenuItem.PerformClick()
-            Answer(Typed(folder & "/page001.htm"), "1", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "page", "sayfa")
-            f.FilesRegulationsToolStripMenuItem.PerformClick()
-        End Using
-        Assert.True(File.Exists(folder & "/sayfa002.htm"))
-        Assert.Contains("target=mainFrame href=""page002.htm#yerimleci0""", File.ReadAllText(folder & "/page/linkler.html"))
-    End Sub
-
-    <Fact>
     Sub LinkRegulationsWithOneRuleAndAConstantRulesFile()
         Dim f As Form1 = Nothing
         Dim folder = LinkRules("onerule", f)

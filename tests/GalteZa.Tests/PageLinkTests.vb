@@ -57,6 +57,21 @@ Public Class PageLinkTests
     End Sub
 
     <Fact>
+    Sub RenameFilesWithTablePageLinksStillFillsLinkler()
+        Dim folder = Pages("renamelinks")
+        File.Delete(Application.StartupPath & "/Hypertml_Table1.txt")
+        Using f = Start()
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "<b>")
+            f.TableColumsToolStripComboBox.Text = "2 Column (Titles and Body)"
+            f.RenameFilesToolStripMenuItem.PerformClick()
+            Answer(Typed(folder & "/page001.htm"), "1", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "page", "sayfa")
+            f.FilesRegulationsToolStripMenuItem.PerformClick()
+        End Using
+        Assert.True(File.Exists(folder & "/sayfa002.htm"))
+        Assert.Contains("target=mainFrame href=""page002.htm#yerimleci0""", File.ReadAllText(folder & "/page/linkler.html"))
+    End Sub
+
+    <Fact>
     Sub TitleLinksDoSavesThePageWithItsTitleLinks()
         Dim folder = Pages("titlelinks")
         Using f = Start()
