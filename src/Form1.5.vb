@@ -275,11 +275,13 @@ Partial Public Class Form1
                         imgLinkName = Mid(aString, aStart, InStr(aStart, aString, ">", CompareMethod.Text) - aStart + 1)
 
                         If InStr(4, imgLinkName, " ", CompareMethod.Text) > 0 Then
-                            ' As in the image section, the value is cut two characters before the
-                            ' first space, dropping its closing quote.
-                            imgLinkName = Mid(imgLinkName, 1, InStr(4, imgLinkName, " ", CompareMethod.Text) - 1 - 1)
+                            ' As in the image section, the value is cut before the first space, and
+                            ' a quoted value also drops its closing quote.
+                            imgLinkName = Mid(imgLinkName, 1, InStr(4, imgLinkName, " ", CompareMethod.Text) - 1)
+                            If Mid(imgLinkName, 6, 1) = """" Then imgLinkName = Mid(imgLinkName, 1, Len(imgLinkName) - 1)
                         Else
-                            imgLinkName = Mid(aString, aStart, InStr(aStart, aString, ">", CompareMethod.Text) - aStart - 1)
+                            imgLinkName = Mid(aString, aStart, InStr(aStart, aString, ">", CompareMethod.Text) - aStart)
+                            If Mid(imgLinkName, 6, 1) = """" Or Mid(imgLinkName, Len(imgLinkName), 1) = "/" Then imgLinkName = Mid(imgLinkName, 1, Len(imgLinkName) - 1)
                         End If
 
                         imgLegth = Len(imgLinkName)
@@ -306,7 +308,9 @@ Partial Public Class Form1
 
                                     End If
 
-                                    If Mid(imgLinkName, Len(imgLinkName), 1) = """" Then
+                                    ' A quoted value keeps its own closing quote; an unquoted one
+                                    ' gets quotes.
+                                    If Mid(imgLinkName, 6, 1) = """" Then
 
 
                                         imgLinkName = "ref=" & """" & "http://" & Host & aPath1 & Mid(imgLinkName, InStr(imgLinkName, "../", CompareMethod.Text) + 2)
@@ -319,7 +323,7 @@ Partial Public Class Form1
 
                                     imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
                                     ' The "h" at aStart is kept, so the new text starts with "ref=".
-                                    aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
+                                    aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth)
 
                                 ElseIf InStr(imgLinkName, "./", CompareMethod.Text) <> Nothing Then
 

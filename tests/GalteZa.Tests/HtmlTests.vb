@@ -48,11 +48,11 @@ Public Class HtmlTests
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webPath1", "/q")
             Dim page = Converted(f, "<html><head><link rel=""stylesheet"" href=""../css/a.css"" type=""text/css""></head><body>" &
                 "<img src=""./i/a.gif"" alt=""x""><img src=b.gif alt=""y""><img src=e.gif><img src=""../i/c.gif""><img src=""https://cdn.example/d.gif"">" &
-                "<a href=""../x.htm"">x</a><a href=""./y.htm"">y</a><a href=""https://www.example.net/z.htm"">z</a>" &
+                "<a href=""../x.htm"">x</a><a href=""./y.htm"">y</a><a href=""https://www.example.net/z.htm"">z</a><a href=w.htm title=w>w</a><a href=../v.htm>v</a>" &
                 "<form action=""../cgi/f.cgi"" method=""post""></form><script>link('href=\""../news/n.htm\"" target=_top');</script></body></html>")
             For Each address In {"href=""http://www.example.org/q/css/a.css"" type", "src=""http://www.example.org/p/i/a.gif"" alt", "src=""http://www.example.org/b.gif"" alt", "src=""http://www.example.org/e.gif"">",
                                  "src=""http://www.example.org/p/i/c.gif"">", "src=""https://cdn.example/d.gif"">", "<a href=""http://www.example.org/q/x.htm"">",
-                                 "<a href=""http://www.example.org/q/y.htm"">", "<a href=""https://www.example.net/z.htm"">",
+                                 "<a href=""http://www.example.org/q/y.htm"">", "<a href=""https://www.example.net/z.htm"">", "<a href=""http://www.example.org/w.htm"" title", "<a href=""http://www.example.org/q/v.htm"">",
                                  "action=""http://www.example.org/q/cgi/f.cgi"" method", "href=\""http://www.example.org/q/news/n.htm\"" target"}
                 Assert.Contains(address, page)
             Next
