@@ -62,8 +62,8 @@ Partial Public Class Form1
                             ' call.
                             If Host = Nothing Then
                                 ' The browser's host is used only while the browser panel is
-                                ' shown; otherwise the user is asked.
-                                If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
+                                ' shown with a page in it; otherwise the user is asked.
+                                If TableLayoutPanel1.Visible = True AndAlso WebBrowser1.Url IsNot Nothing AndAlso Not WebBrowser1.Url.Host = Nothing Then
 
                                     Try
                                         Host = WebBrowser1.Url.Host
@@ -234,7 +234,7 @@ Partial Public Class Form1
                     ' Unlike the image section, this prompt neither reads nor saves the registry.
                     If Host = Nothing Then
 
-                        If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
+                        If TableLayoutPanel1.Visible = True AndAlso WebBrowser1.Url IsNot Nothing AndAlso Not WebBrowser1.Url.Host = Nothing Then
 
 
                             Try
@@ -452,7 +452,7 @@ Partial Public Class Form1
                     If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
-                            If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
+                            If TableLayoutPanel1.Visible = True AndAlso WebBrowser1.Url IsNot Nothing AndAlso Not WebBrowser1.Url.Host = Nothing Then
                                 Try
                                     Host = WebBrowser1.Url.Host
 
@@ -569,7 +569,7 @@ Partial Public Class Form1
                     If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
-                            If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
+                            If TableLayoutPanel1.Visible = True AndAlso WebBrowser1.Url IsNot Nothing AndAlso Not WebBrowser1.Url.Host = Nothing Then
                                 Try
                                     Host = WebBrowser1.Url.Host
 
@@ -701,7 +701,7 @@ Partial Public Class Form1
                     If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
                         If Host = Nothing Then
-                            If TableLayoutPanel1.Visible = True AndAlso Not WebBrowser1.Url.Host = Nothing Then
+                            If TableLayoutPanel1.Visible = True AndAlso WebBrowser1.Url IsNot Nothing AndAlso Not WebBrowser1.Url.Host = Nothing Then
                                 Try
                                     Host = WebBrowser1.Url.Host
 

@@ -80,6 +80,24 @@ Public Class HtmlTests
     End Sub
 
     <Fact>
+    Sub HtmDocLinksAskForTheHostWhileTheBrowserHasNoPage()
+        Dim folder = NewFolder("nopage")
+        File.WriteAllText(folder & "/page001.htm", "<html><body><img src=""a.gif""></body></html>")
+        Using f = Start()
+            f.HtmDocLinksToolStripMenuItem.PerformClick()
+            f.HtmConvertToolStripMenuItem.PerformClick()
+            f.TablePageLinksToolStripMenuItem.PerformClick()
+            f.TitleLinksMenuItem.PerformClick()
+            ' The browser panel is open, and no page has been loaded in it.
+            Answer("", Typed(folder & "/page001.htm"))
+            Raise(f.CheckBox1, "OnClick", EventArgs.Empty)
+            Answer(Typed(folder & "/page001.htm"), "htm", "www.example.org")
+            f.FilesRegulationsToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Contains("<img src=""http://www.example.org/a.gif"">", File.ReadAllText(folder & "/page/page001.htm"))
+    End Sub
+
+    <Fact>
     Sub FilesRegulationsWithCharConvertWritesConvertedCopies()
         Dim folder = NewFolder("charconvert")
         File.WriteAllText(folder & "/page001.htm", "<html><body><p>merhaba</p></body></html>")
