@@ -1,9 +1,3 @@
-Imports System.IO
-Imports System.Text
-Imports System.Math
-Imports System.Runtime.InteropServices.Marshal
-Imports Microsoft.Win32
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Drawing.Text
-Imports Microsoft.Win32
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,3 @@
-Imports System.Text
 Partial Public Class Form1
     Inherits Form
 

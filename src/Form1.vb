@@ -1,7 +1,3 @@
-Imports System.Text.ASCIIEncoding
-Imports Microsoft.Win32
-Imports System.ComponentModel
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
