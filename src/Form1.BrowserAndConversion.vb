@@ -248,8 +248,8 @@ here:
             Dim sonuc As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç", "")
             If MessagesMenu.Checked = True Then
                 cevap = MsgBox("Do you want really link regulation?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
-                ' MsgBox returns 6 for Yes; any other answer skips the replacement.
-                If cevap <> 6 Then GoTo l
+                ' Any answer but Yes skips the replacement.
+                If cevap <> MsgBoxResult.Yes Then GoTo l
             End If
 
             ' Only the unnumbered aranan/sonuç pair is read here, and an empty search string is
@@ -459,7 +459,7 @@ vbCrLf & vbCrLf & "You can stretch (enlarge) the textbox""chr(39)""es by double 
 
         Dim tt As String = ""
         Dim dizi As Object = strTabela.ToCharArray
-        If zzzz = 6 Then
+        If zzzz = MsgBoxResult.Yes Then
             For i As Integer = 0 To UBound(dizi)
                 Dim yy As Object = tt & vbCrLf & dizi(i) & " " & AscW(dizi(i))
                 tt = yy
@@ -475,7 +475,7 @@ vbCrLf & vbCrLf & "You can stretch (enlarge) the textbox""chr(39)""es by double 
         Else
             MsgBox("Verilerde HATA var! Metin aynen kalıyor!")
         End If
-        If zzzz = 6 Then
+        If zzzz = MsgBoxResult.Yes Then
             ' The result goes in front of what TextBox1 already held.
             TextBox1.Text = tt & vbCrLf & vbCrLf & strTabela & vbCrLf & vbCrLf & TextBox1.Text
         Else

@@ -476,8 +476,7 @@ Partial Public Class Form1
                 MessageBoxIcon.Exclamation, _
                 MessageBoxDefaultButton.Button2, _
                 MessageBoxOptions.ServiceNotification, False)
-                ' 1 is DialogResult.OK.
-                Case 1 'buttonların sayısına göre dönüş
+                Case DialogResult.OK 'buttonların sayısına göre dönüş
                     'ok oldu ise file save sy
                     ' The summary from "TrRs = " on is not saved; text without it is saved whole.
                     If InStr(iString, "TrRs = ", CompareMethod.Text) > 0 Then iString = Mid(iString, 1, InStr(iString, "TrRs = ", CompareMethod.Text) - 1)

@@ -17,9 +17,9 @@ Partial Public Class Form1
             ' The rules are being edited on the panel: the file is left as it is.
             If sonuç = "&#Norralin;" Then Exit Sub
             dosyaDIYOL = MsgBox("Link regulated file to be replaced with the previous?", MsgBoxStyle.OkCancel)
-            ' 1 is OK. The original file then holds only the link-regulated text, before page
-            ' links and title links are added.
-            If dosyaDIYOL = 1 Then
+            ' On OK the original file holds only the link-regulated text, before page links and
+            ' title links are added.
+            If dosyaDIYOL = MsgBoxResult.Ok Then
                 My.Computer.FileSystem.WriteAllText(OpenFileDialog1.FileName, sonuç, False)
             Else
                 MsgBox("Original file not Changed!")
@@ -103,7 +103,7 @@ Partial Public Class Form1
                     ' Splitting on CR alone leaves the LF at the start of every later line. The
                     ' marker checks look inside the first six or five characters so that this LF
                     ' and a one- or two-digit rule number still fit.
-                    For Each line In LineStr.Split(Chr(13))
+                    For Each line In LineStr.Split(ControlChars.Cr)
                         If line.ToString.Length > 1 Then
                             If Mid(line, 1, 6).Contains(": -") Then
                                 LineNum += 1
@@ -178,9 +178,9 @@ Partial Public Class Form1
                     LineStr &= vbNewLine & "HTML Document Regulations:" & vbNewLine & My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\_linkDüzeltme.txt")
                 End If
                 LineStr = MsgBox("DO YOU WANT REGULATION KEYS TO BE RENEWED?" & vbNewLine & LineStr, MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.SystemModal, "DO YOU WANT REGULATION KEYS TO BE RENEWED?")
-                ' 7 is No, which switches prompts off for later calls and applies the stored
-                ' rules. Any other answer opens the editing panel instead.
-                If LineStr = 7 Then
+                ' No switches prompts off for later calls and applies the stored rules. Any other
+                ' answer opens the editing panel instead.
+                If LineStr = MsgBoxResult.No Then
                     MessagesMenu.Checked = False
                 Else
                     regulationKey(0) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & 0, "")

@@ -65,8 +65,8 @@ Partial Public Class Form1
                 TextBox4.Text = replacevar
                 ' CR and LF become visible markers so multi-line text fits a single-line InputBox;
                 ' for example "a" & CR & LF & "b" becomes "a *carriageReturn;  *lineFeed; b".
-                oldvar = Replace(oldvar, Chr(13), " *carriageReturn; ")
-                oldvar = Replace(oldvar, Chr(10), " *lineFeed; ")
+                oldvar = Replace(oldvar, vbCr, " *carriageReturn; ")
+                oldvar = Replace(oldvar, vbLf, " *lineFeed; ")
                 Label2.Text = "ATTENTION PLEASE!: If SEARCH string is long and has carriage return and line feeds then write nullstring to inbox textbox, then after write the SEARCH string to textbox beneath here!"
                 oldvar = ""
                 ' In VB an empty string compares equal to Nothing, so this path always returns
@@ -75,8 +75,8 @@ Partial Public Class Form1
                     Exit Sub
                 End If
                 TextBox3.Text = replacevar
-                replacevar = Replace(replacevar, Chr(13), " *carriageReturn; ")
-                replacevar = Replace(replacevar, Chr(10), " *lineFeed; ")
+                replacevar = Replace(replacevar, vbCr, " *carriageReturn; ")
+                replacevar = Replace(replacevar, vbLf, " *lineFeed; ")
                 Label2.Text = "ATTENTION PLEASE!: If REPLACE string is long and has carriage return and line feeds then write nullstring to this inbox textbox, then after write the REPLACE String to textbox beneath here!"
                 Application.DoEvents()
                 replacevar = InputBox("new Link!", "Link regulation", replacevar)
@@ -86,12 +86,12 @@ Partial Public Class Form1
                 End If
                 If oldvar <> Nothing Then
                     ' Reverses the markers; the worked example round-trips to "a" & CR & LF & "b".
-                    oldvar = Replace(oldvar, " *carriageReturn; ", Chr(13))
-                    oldvar = Replace(oldvar, " *lineFeed; ", Chr(10))
+                    oldvar = Replace(oldvar, " *carriageReturn; ", vbCr)
+                    oldvar = Replace(oldvar, " *lineFeed; ", vbLf)
                 End If
                 If replacevar <> Nothing Then
-                    replacevar = Replace(replacevar, " *carriageReturn; ", Chr(13))
-                    replacevar = Replace(replacevar, " *lineFeed; ", Chr(10))
+                    replacevar = Replace(replacevar, " *carriageReturn; ", vbCr)
+                    replacevar = Replace(replacevar, " *lineFeed; ", vbLf)
                 End If
                 ' The registry receives the text with real line breaks, not the markers.
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan", oldvar)

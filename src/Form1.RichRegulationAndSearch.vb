@@ -40,7 +40,7 @@ Partial Public Class Form1
 
             ' The <br> goes before the control word so it stays in the text of the paragraph being
             ' closed.
-            repStr = Replace(repStr, "\par" & Chr(13), "<br>\par" & Chr(13), 1, -1, CompareMethod.Text) '<br> regulation
+            repStr = Replace(repStr, "\par" & vbCr, "<br>\par" & vbCr, 1, -1, CompareMethod.Text) '<br> regulation
             repStr = Replace(repStr, "\line", "<br>\line", 1, -1, CompareMethod.Text)
 
             ' "\trowd" is handled before "\row". "\row" cannot match inside "\trowd", because
@@ -117,9 +117,9 @@ Partial Public Class Form1
                     resimEnHeight = renkstr.Split("\")(2)
                     resimEnWidth = Mid(resimEnWidth, 9) / 20
                     resimEnHeight = Mid(resimEnHeight.Split(" ")(0), 9) / 20
-                    resimstring = resimstring & Chr(13) & Chr(10) & Chr(13) & Chr(10) & renkstr & Chr(13) & Chr(10) & "W=" & resimEnWidth & "pt H=" & resimEnHeight & "pt"
+                    resimstring = resimstring & vbCrLf & vbCrLf & renkstr & vbCrLf & "W=" & resimEnWidth & "pt H=" & resimEnHeight & "pt"
                 Catch
-                    resimstring = resimstring & Chr(13) & Chr(10) & Chr(13) & Chr(10) & Mid(repStr, renk1, 30)
+                    resimstring = resimstring & vbCrLf & vbCrLf & Mid(repStr, renk1, 30)
                 End Try
                 renk1 = InStr(renk1 + 33, repStr, "\picwgoal", CompareMethod.Text)
             End While
@@ -355,7 +355,7 @@ yok:
         Try
             ' The current occurrence is read from Label1. If that fails it stays 0, so record 1 is
             ' shown.
-            sayı = CInt(Mid(Label1.Text, InStr(Label1.Text, ": ") + 2, InStr(Label1.Text, Chr(13)) - InStr(Label1.Text, ": ") - 2))
+            sayı = CInt(Mid(Label1.Text, InStr(Label1.Text, ": ") + 2, InStr(Label1.Text, vbCr) - InStr(Label1.Text, ": ") - 2))
         Catch
         End Try
 

@@ -213,8 +213,8 @@ Partial Public Class Form1
         curLength = 0
         ' The first line of aString is the source file's path and the rest is the page HTML. The
         ' path line must end in CR LF, because the +2 on the next line removes both characters.
-        bastarihtml = aString.Substring(0, aString.IndexOfAny(Chr(13) & Chr(10))) 'Path
-        aString = aString.Remove(0, aString.IndexOfAny(Chr(13) & Chr(10)) + 2)
+        bastarihtml = aString.Substring(0, aString.IndexOfAny(vbCrLf)) 'Path
+        aString = aString.Remove(0, aString.IndexOfAny(vbCrLf) + 2)
 
         Dim ReadTable As String
 
@@ -358,7 +358,7 @@ Partial Public Class Form1
         curLength = InStr(aString, "<body", CompareMethod.Text)
         If curLength > 0 Then curLength = InStr(curLength + 3, aString, ">", CompareMethod.Text)
         If curLength > 0 Then
-            aString = Mid(aString, 1, curLength) & Chr(13) & Chr(10) & sıradakiLink & Mid(aString, curLength + 1)
+            aString = Mid(aString, 1, curLength) & vbCrLf & sıradakiLink & Mid(aString, curLength + 1)
         End If
 
         ' The +8 skips the eight characters of "&gövde1;". The rest is inserted just before
@@ -366,7 +366,7 @@ Partial Public Class Form1
         sıradakiLink = Mid(ReadTable, InStr(ReadTable, "&gövde1;", CompareMethod.Text) + 8)
         curLength = InStr(aString, "</body", CompareMethod.Text)
         If curLength > 0 Then
-            aString = Mid(aString, 1, curLength - 1) & Chr(13) & Chr(10) & sıradakiLink & Mid(aString, curLength)
+            aString = Mid(aString, 1, curLength - 1) & vbCrLf & sıradakiLink & Mid(aString, curLength)
         End If
 
         ' Every paragraph that has margin-bottom:0pt is also indented 20pt, which matches the

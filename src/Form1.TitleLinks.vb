@@ -14,7 +14,7 @@ Partial Public Class Form1
         imleçYeri = InStr(girişdeğişken, "&###")
 
         If imleçYeri = 0 Then
-            imleçYeri = InStr(1, girişdeğişken, "<BODY", 1)
+            imleçYeri = InStr(1, girişdeğişken, "<BODY", CompareMethod.Text)
 
             If imleçYeri = 0 Then
                 MsgBox("<BODY İmleç Bulunamadı")
@@ -38,7 +38,7 @@ Partial Public Class Form1
             ' The "başa" anchor is placed right after the opening body tag. Every back-to-top link
             ' built below points to it.
             imleçYeri = InStr(girişdeğişken, "<body", CompareMethod.Text)
-            imleçYeri = InStr(imleçYeri + 1, girişdeğişken, ">", 1)
+            imleçYeri = InStr(imleçYeri + 1, girişdeğişken, ">", CompareMethod.Text)
             girişdeğişken = Mid(girişdeğişken, 1, imleçYeri) & "<a name=""başa""></a>" & Mid(girişdeğişken, imleçYeri + 1)
             If MessagesMenu.Checked Then MsgBox("Top sign placed here! : " & Mid(girişdeğişken, imleçYeri, 50))
         End If
@@ -61,7 +61,7 @@ Partial Public Class Form1
 
             ' When "&Sayfalara_Linkler;" is present, the search for k starts there and text before
             ' it is ignored. The marker itself is removed once marking is over.
-            bulundu = InStr(InStr(girişdeğişken, "&Sayfalara_Linkler;", CompareMethod.Text), girişdeğişken, k, 1)
+            bulundu = InStr(InStr(girişdeğişken, "&Sayfalara_Linkler;", CompareMethod.Text), girişdeğişken, k, CompareMethod.Text)
         Else
             bulundu = InStr(girişdeğişken, k, CompareMethod.Text)
         End If
@@ -85,8 +85,8 @@ Partial Public Class Form1
             koyuTr = "</"
         End If
 
-        brc = InStr(bulundu + 1, girişdeğişken, ">", 1)
-        brk = InStr(bulundu + 1, girişdeğişken, "<", 1)
+        brc = InStr(bulundu + 1, girişdeğişken, ">", CompareMethod.Text)
+        brk = InStr(bulundu + 1, girişdeğişken, "<", CompareMethod.Text)
         ' When "<" comes before ">" and there is text between them, the match sits in plain text.
         ' brc then moves to the last character of k, so the heading starts right after k.
         If brk < brc Then
@@ -98,7 +98,7 @@ Partial Public Class Form1
         If MessagesMenu.Checked Then MsgBox(Mid(girişdeğişken, brc - 1, 100), MsgBoxStyle.OkCancel)
 
         Do While bulundu > 0 And brc > 0
-            başlık = Trim(Mid(girişdeğişken, brc + 1, InStr(brc + 1, girişdeğişken, "<", 1) - brc - 1))
+            başlık = Trim(Mid(girişdeğişken, brc + 1, InStr(brc + 1, girişdeğişken, "<", CompareMethod.Text) - brc - 1))
             başlık = Replace(başlık, "&nbsp;", "")
             başlık = Replace(başlık, vbCr, "")
             başlık = Replace(başlık, vbLf, "")
@@ -106,16 +106,16 @@ Partial Public Class Form1
             ' If the text after brc is blank, the search hops to the next ">" until some text
             ' turns up. It stops when no "<" follows.
             Do While Trim(başlık) = Nothing And brc > 0
-                brc = InStr(brc + 1, girişdeğişken, ">", 1) 'bir sonra > bulanmalı.
-                If InStr(brc + 1, girişdeğişken, "<", 1) <= 0 Then
+                brc = InStr(brc + 1, girişdeğişken, ">", CompareMethod.Text) 'bir sonra > bulanmalı.
+                If InStr(brc + 1, girişdeğişken, "<", CompareMethod.Text) <= 0 Then
                     Exit Do
                 End If
-                başlık = Mid(girişdeğişken, brc + 1, InStr(brc + 1, girişdeğişken, "<", 1) - brc - 1)
+                başlık = Mid(girişdeğişken, brc + 1, InStr(brc + 1, girişdeğişken, "<", CompareMethod.Text) - brc - 1)
                 başlık = Replace(Trim(Replace(başlık, "&nbsp;", "")), vbCr, "")
                 başlık = Replace(başlık, vbLf, "")
             Loop
 
-            If MessagesMenu.Checked Then MsgBox(Trim(Mid(girişdeğişken, brc + 1, InStr(brc + 1, girişdeğişken, "<", 1) - brc - 1)), MsgBoxStyle.OkCancel)
+            If MessagesMenu.Checked Then MsgBox(Trim(Mid(girişdeğişken, brc + 1, InStr(brc + 1, girişdeğişken, "<", CompareMethod.Text) - brc - 1)), MsgBoxStyle.OkCancel)
             ' Headings that are already marked are left alone, so a second run does not mark them
             ' twice. "aa#" is also found inside "aaa#", so a heading refused in review stays refused.
             If InStr(başlık, "aa#", CompareMethod.Text) > 0 Or InStr(başlık, "ccc#", CompareMethod.Text) > 0 Then
@@ -165,11 +165,11 @@ Partial Public Class Form1
 
             End If
 
-            bulundu = InStr(bulundu + 1, girişdeğişken, k, 1)
+            bulundu = InStr(bulundu + 1, girişdeğişken, k, CompareMethod.Text)
 
-            brc = InStr(bulundu + 1, girişdeğişken, ">", 1)
+            brc = InStr(bulundu + 1, girişdeğişken, ">", CompareMethod.Text)
 
-            brk = InStr(bulundu + 1, girişdeğişken, "<", 1)
+            brk = InStr(bulundu + 1, girişdeğişken, "<", CompareMethod.Text)
             If brk < brc Then
                 If brk - bulundu > 1 Then
                     If Not Trim(Mid(girişdeğişken, bulundu + 1, brk - bulundu - 1)) = "" Then brc = bulundu + k.Length - 1
@@ -185,12 +185,12 @@ Partial Public Class Form1
                 ' Adding 3 skips past "aa#". "aa#" is also found inside "aaa#", so both kinds of
                 ' mark are visited.
                 bulundu = bulundu + 3
-                brc = InStr(bulundu, girişdeğişken, koyuTr, 1)
+                brc = InStr(bulundu, girişdeğişken, koyuTr, CompareMethod.Text)
                 If brc = 0 Then Exit Do
 
                 If brc - bulundu >= h Then
 
-                    brk = InStr(bulundu, girişdeğişken, "<br>", 1)
+                    brk = InStr(bulundu, girişdeğişken, "<br>", CompareMethod.Text)
                     If brk > 0 Then başlık = Mid(girişdeğişken, brk, 30)
 
                     Do While brk > 0 And brk < brc
@@ -205,7 +205,7 @@ Partial Public Class Form1
                         If brk >= brc Then Exit Do
 
 
-                        If InStr(brk, girişdeğişken, "<br>", 1) > brc Then
+                        If InStr(brk, girişdeğişken, "<br>", CompareMethod.Text) > brc Then
 
                             yazıBoyu = Mid(girişdeğişken, brk, brc - brk)
                             ' This finds the last ">" in the segment so brk can skip its tags. For
@@ -213,9 +213,9 @@ Partial Public Class Form1
                             y1 = InStr(yazıBoyu, "<", CompareMethod.Text)
                             y2 = 0
                             Do While y1 > 0
-                                y2 = InStr(y1, yazıBoyu, ">", 1)
+                                y2 = InStr(y1, yazıBoyu, ">", CompareMethod.Text)
                                 If y2 > 0 Then
-                                    y1 = InStr(y2, yazıBoyu, "<", 1)
+                                    y1 = InStr(y2, yazıBoyu, "<", CompareMethod.Text)
                                 Else
                                     y1 = 0
                                 End If
@@ -261,15 +261,15 @@ Partial Public Class Form1
 
                                 End If
                             End If
-                        ElseIf (InStr(brk, girişdeğişken, "<br>", 1) - brk) >= h Then
+                        ElseIf (InStr(brk, girişdeğişken, "<br>", CompareMethod.Text) - brk) >= h Then
 
-                            yazıBoyu = Mid(girişdeğişken, brk, InStr(brk, girişdeğişken, "<br>", 1) - brk)
+                            yazıBoyu = Mid(girişdeğişken, brk, InStr(brk, girişdeğişken, "<br>", CompareMethod.Text) - brk)
                             y1 = InStr(yazıBoyu, "<", CompareMethod.Text)
                             y2 = 0
                             Do While y1 > 0
-                                y2 = InStr(y1, yazıBoyu, ">", 1)
+                                y2 = InStr(y1, yazıBoyu, ">", CompareMethod.Text)
                                 If y2 > 0 Then
-                                    y1 = InStr(y2, yazıBoyu, "<", 1)
+                                    y1 = InStr(y2, yazıBoyu, "<", CompareMethod.Text)
                                 Else
                                     y1 = 0
                                 End If
@@ -279,7 +279,7 @@ Partial Public Class Form1
 
                             End If
 
-                            yazıBoyu = Mid(girişdeğişken, brk, InStr(brk, girişdeğişken, "<br>", 1) - brk)
+                            yazıBoyu = Mid(girişdeğişken, brk, InStr(brk, girişdeğişken, "<br>", CompareMethod.Text) - brk)
                             yazıBoyu = Replace(yazıBoyu, vbCr, "", 1, -1, CompareMethod.Text)
                             yazıBoyu = Replace(yazıBoyu, vbLf, "", 1, -1, CompareMethod.Text)
 
@@ -312,12 +312,12 @@ Partial Public Class Form1
                             End If
 
                         End If
-                        brk = InStr(brk, girişdeğişken, "<br>", 1)
+                        brk = InStr(brk, girişdeğişken, "<br>", CompareMethod.Text)
                     Loop
                 End If
                 ' The next search starts after the closing tag, so marks just placed inside this
                 ' element are not visited again.
-                bulundu = InStr(brc + koyuTr.Length, girişdeğişken, "aa#", 1)
+                bulundu = InStr(brc + koyuTr.Length, girişdeğişken, "aa#", CompareMethod.Text)
 
             Loop
 
@@ -395,7 +395,7 @@ Partial Public Class Form1
             End If
 
 
-            bulundular = InStr(brc, girişdeğişken, "<", 1)
+            bulundular = InStr(brc, girişdeğişken, "<", CompareMethod.Text)
 
             If bulundular = 0 Then
                 MsgBox("başlık bulunamadı, kendiniz bulun ve devam edin!")
@@ -420,8 +420,8 @@ Partial Public Class Form1
                 bulundum = brc
             Else
                 Do
-                    bulundum = InStr(bulundular + 1, girişdeğişken, ">", 1)
-                    bulundular = InStr(bulundular + 1, girişdeğişken, "<", 1)
+                    bulundum = InStr(bulundular + 1, girişdeğişken, ">", CompareMethod.Text)
+                    bulundular = InStr(bulundular + 1, girişdeğişken, "<", CompareMethod.Text)
                     başlık = Mid(girişdeğişken, bulundum + 1, bulundular - bulundum - 1)
                 Loop While Trim(başlık) = ""
 
@@ -430,15 +430,15 @@ Partial Public Class Form1
             mevcutBasliksi = başlık
 
             If PtitleToolStripMenuItem.Checked = True Then
-                bulundular = InStr(bulundum, girişdeğişken, "</span", 1)
+                bulundular = InStr(bulundum, girişdeğişken, "</span", CompareMethod.Text)
                 ' The heading is widened to its whole span only when a "</span" comes before the
                 ' next "<span". With no later "<span", the comparison is against zero and the
                 ' widening is skipped.
-                If bulundular >= InStr(bulundum, girişdeğişken, "<span", 1) Then
+                If bulundular >= InStr(bulundum, girişdeğişken, "<span", CompareMethod.Text) Then
                     GoTo Ptitlekaldimi
                 End If
                 bas3 = InStrRev(girişdeğişken, "<span", brc)
-                bulundular = InStr(bulundular, girişdeğişken, ">", 1)
+                bulundular = InStr(bulundular, girişdeğişken, ">", CompareMethod.Text)
                 başlık = Mid(girişdeğişken, bas3, bulundular - bas3 + 1)
 
             End If
@@ -446,14 +446,14 @@ Ptitlekaldimi:
 
             If MessagesMenu.Checked = True Then
                 yer = MsgBox("İşlenecek Başlık: " & vbCrLf & Mid(girişdeğişken, brc - 1, bulundular - brc + 4) & vbCrLf & vbCrLf & başlık, MsgBoxStyle.YesNoCancel)
-                ' 7 is No: the remaining headings are dropped, and those already done still get
-                ' contents entries. 2 is Cancel: only the messages are switched off.
-                If yer = 7 Then
+                ' No: the remaining headings are dropped, and those already done still get
+                ' contents entries. Cancel: only the messages are switched off.
+                If yer = vbNo Then
                     MsgBox("'" & TextBox2.SelectedText & "' başlığın işleme konarak kısa yol " & vbCrLf & "oluşturulmasından vazgeçildi!")
                     brc = bulundum + 4
                     Exit Do
 
-                ElseIf yer = 2 Then
+                ElseIf yer = vbCancel Then
                     MessagesMenu.Checked = False
                     MsgBox("Messages aborted!")
                 End If
@@ -466,8 +466,8 @@ Ptitlekaldimi:
             ReDim Preserve linkIsimleri(y1), başlıklar(y1), kısayolAdet(y1), yazıboyudizi(y1), renkdizisi(y1), kısayoluTitlemi(y1)
             Dim kısayoluImleciVarmi As Long, kısayoluMevcuttitlemi As Long
 
-            kısayoluImleciVarmi = InStr(bulundum, girişdeğişken, "<!--/ru-->", 1)
-            kısayoluMevcuttitlemi = InStr(bulundum, girişdeğişken, "<!--ru-->", 1)
+            kısayoluImleciVarmi = InStr(bulundum, girişdeğişken, "<!--/ru-->", CompareMethod.Text)
+            kısayoluMevcuttitlemi = InStr(bulundum, girişdeğişken, "<!--ru-->", CompareMethod.Text)
 
             ' The flag is 1 when a "<!--/ru-->" comes after the heading before any "<!--ru-->". In
             ' that case the heading is wrapped in these comments in the contents list and the
@@ -524,7 +524,7 @@ Ptitlekaldimi:
                 ' skipped. The six characters after the next "#" are taken.
                 If Mid(girişdeğişken, konum - 1, 1) = ";" Or Mid(girişdeğişken, konum - 1, 1) = " " Then
 
-                    rengi = Mid(girişdeğişken, InStr(konum, girişdeğişken, "#", 1) + 1, 6)
+                    rengi = Mid(girişdeğişken, InStr(konum, girişdeğişken, "#", CompareMethod.Text) + 1, 6)
 
                     konum = 0
                 Else
@@ -543,11 +543,11 @@ Ptitlekaldimi:
                     If w3 = 0 Then
                         yargıstr = "8pt"
                     Else
-                        konum = InStrRev(girişdeğişken, "font-size:", brc, 1)
+                        konum = InStrRev(girişdeğişken, "font-size:", brc, CompareMethod.Text)
                         If konum > 0 Then
                             ' "font-size:14pt;" is trimmed to "14pt" by dropping the first 10
                             ' characters and the final ";".
-                            yargıstr = Mid(girişdeğişken, konum, InStr(konum, girişdeğişken, ";", 1) - konum + 1)
+                            yargıstr = Mid(girişdeğişken, konum, InStr(konum, girişdeğişken, ";", CompareMethod.Text) - konum + 1)
                             yargıstr = Mid(yargıstr, 11, Len(yargıstr) - 11)
                         Else
                             yargıstr = "10pt"
@@ -591,7 +591,7 @@ Ptitlekaldimi:
                             If MessagesMenu.Checked = True Then MsgBox(Mid(mevcutBasliksi, 1, bulundum))
                             Exit Do
                         Else
-                            bulundum = InStr(bulundum + 1, mevcutBasliksi, "&nbsp;", 1)
+                            bulundum = InStr(bulundum + 1, mevcutBasliksi, "&nbsp;", CompareMethod.Text)
                         End If
                     Loop While bulundum > 0
 
@@ -629,10 +629,10 @@ Ptitlekaldimi:
 
             If InStr(başlık, "</span>", CompareMethod.Text) > 0 Then
 
-                bulundum = InStr(brc + Len(linkkodu), girişdeğişken, mevcutBasliksi, 1)
+                bulundum = InStr(brc + Len(linkkodu), girişdeğişken, mevcutBasliksi, CompareMethod.Text)
                 If bulundum > 0 Then girişdeğişken = Mid(girişdeğişken, 1, bulundum - 1) & Mid(girişdeğişken, bulundum + Len(mevcutBasliksi))
             Else
-                bulundum = InStr(brc + Len(linkkodu), girişdeğişken, mevcutBasliksi, 1)
+                bulundum = InStr(brc + Len(linkkodu), girişdeğişken, mevcutBasliksi, CompareMethod.Text)
                 If bulundum > 0 Then girişdeğişken = Mid(girişdeğişken, 1, bulundum - 1) & Mid(girişdeğişken, bulundum + Len(mevcutBasliksi))
             End If
 
@@ -642,8 +642,8 @@ Ptitlekaldimi:
 
             y1 = y1 + 1
 
-            bulundu = InStr(brc + 1, girişdeğişken, "aaa#", 1)
-            brc = InStr(brc + 1, girişdeğişken, "ccc#", 1)
+            bulundu = InStr(brc + 1, girişdeğişken, "aaa#", CompareMethod.Text)
+            brc = InStr(brc + 1, girişdeğişken, "ccc#", CompareMethod.Text)
         Loop
 
         If MessagesMenu.Checked = True Then
@@ -739,7 +739,7 @@ Ptitlekaldimi:
             girişdeğişken = Mid(girişdeğişken, 1, bulundum - 1) & linkkodu & Mid(girişdeğişken, bulundum)
 
             ' The heading text goes into the first "</a" of the code just inserted.
-            bulundular = InStr(bulundum, girişdeğişken, "</a", 1)
+            bulundular = InStr(bulundum, girişdeğişken, "</a", CompareMethod.Text)
             girişdeğişken = Mid(girişdeğişken, 1, bulundular - 1) & başlık & Mid(girişdeğişken, bulundular)
             y1 = y1 + 1
 
