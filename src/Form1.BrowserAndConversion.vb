@@ -274,7 +274,7 @@ here1:
         stt = InStr(Text, "&#", CompareMethod.Text)
         If stt Then
             Do
-                linkLinkler = InStr(CInt(stt), Text, ";", CompareMethod.Text)
+                linkLinkler = InStr(stt, Text, ";", CompareMethod.Text)
                 If linkLinkler > 0 Then
                     ' A hex form such as "&#x41;" or a value ChrW rejects ends up in Catch, and
                     ' every later reference is left undecoded.
@@ -289,7 +289,7 @@ here1:
 
                 End If
                 ' Searching from stt + 1 steps past the char just inserted.
-                stt = InStr(CInt(stt + 1), Text, "&#", CompareMethod.Text)
+                stt = InStr(stt + 1, Text, "&#", CompareMethod.Text)
             Loop While stt
         End If
 
@@ -461,8 +461,7 @@ vbCrLf & vbCrLf & "You can stretch (enlarge) the textbox""chr(39)""es by double 
         Dim dizi As Object = strTabela.ToCharArray
         If zzzz = MsgBoxResult.Yes Then
             For i As Integer = 0 To UBound(dizi)
-                Dim yy As Object = tt & vbCrLf & dizi(i) & " " & AscW(dizi(i))
-                tt = yy
+                tt &= vbCrLf & dizi(i) & " " & AscW(dizi(i))
             Next
         End If
         ' The default 9 is the tab char; Val of non-numeric input gives 0, which goes to the error

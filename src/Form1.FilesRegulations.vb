@@ -42,7 +42,7 @@ Partial Public Class Form1
             kat3 = Mid(OpenFileDialog1.FileName, 1, OpenFileDialog1.FileName.LastIndexOf("."))
             kat3 = Mid(kat3, kat3.LastIndexOf("\") + 1)
             kat3 = Mid(kat3, 1, kat3.Length - 3)
-            gecici = CStr(kat3).Substring(1)
+            gecici = kat3.Substring(1)
             kat3 = Mid(OpenFileDialog1.FileName, 1, OpenFileDialog1.FileName.LastIndexOf("\")) + kat3
             If Not My.Computer.FileSystem.DirectoryExists(kat3) Then My.Computer.FileSystem.CreateDirectory(kat3)
             hedef = linklerFrame(OpenFileDialog1.FileName)
@@ -361,7 +361,7 @@ Partial Public Class Form1
 
         'Düzeltilmesi Gereken Paragrafların Saklanılmesi
 
-        dznk = CLng(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", 1))
+        dznk = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", 1)
         If dznk > 1 Then
             ' The arrays are declared with one element, so they are grown to hold every entry.
             ReDim Preserve kllar(dznk - 1)
@@ -370,8 +370,8 @@ Partial Public Class Form1
             For kznk = 0 To dznk - 1
                 ' A read that fails leaves that entry out of the list.
                 Try
-                    kllar(kznk) = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & kznk, ""))
-                    stra1x(kznk) = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & kznk, ""))
+                    kllar(kznk) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & kznk, "")
+                    stra1x(kznk) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & kznk, "")
                     hedef = hedef & vbNewLine & kznk + 1 & ": -" & kllar(kznk) & vbNewLine & "   -" & stra1x(kznk)
                 Catch
                 End Try

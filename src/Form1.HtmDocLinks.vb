@@ -166,8 +166,6 @@ Partial Public Class Form1
                                     ' Values containing "#" are left as they are.
                                     If InStr(imgLinkName, "#", CompareMethod.Text) <> Nothing Then
 
-                                        imgLinkName = imgLinkName
-
                                     ElseIf InStr(imgLinkName, "src=""", CompareMethod.Text) > 0 And Mid(imgLinkName, Len("src=""") + 1, 1) <> "/" Then
 
 
@@ -362,8 +360,6 @@ Partial Public Class Form1
                                 Else
 
                                     If InStr(imgLinkName, "#", CompareMethod.Text) <> Nothing Then
-
-                                        imgLinkName = imgLinkName
 
                                     ElseIf InStr(imgLinkName, "href=""", CompareMethod.Text) > 0 And Mid(imgLinkName, Len("href=""") + 1, 1) <> "/" Then
 
@@ -614,8 +610,6 @@ Partial Public Class Form1
                                 ' ##### IF THE LİNKNAME CAN NOT FOUND
 
                                 If InStr(imgLinkName, "#", CompareMethod.Text) <> Nothing Then
-
-                                    imgLinkName = imgLinkName
 
                                 ElseIf InStr(imgLinkName, "ref=""", CompareMethod.Text) > 0 And Mid(imgLinkName, Len("ref=""") + 1, 1) <> "/" Then
 

@@ -97,14 +97,14 @@ Partial Public Class Form1
             regulationNumber = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", "1"), "1")
             If regulationNumber = 1 Then
                 If My.Computer.FileSystem.FileExists(Application.StartupPath & "\_CorrectionSabit.txt") Then
-                    LineStr = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\_CorrectionSabit.txt").ToString
+                    LineStr = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\_CorrectionSabit.txt")
                     LineNum = -1
                     lineFlg = 0
                     ' Splitting on CR alone leaves the LF at the start of every later line. The
                     ' marker checks look inside the first six or five characters so that this LF
                     ' and a one- or two-digit rule number still fit.
                     For Each line In LineStr.Split(ControlChars.Cr)
-                        If line.ToString.Length > 1 Then
+                        If line.Length > 1 Then
                             If Mid(line, 1, 6).Contains(": -") Then
                                 LineNum += 1
                                 ReDim Preserve regulationKey(LineNum)
@@ -115,11 +115,11 @@ Partial Public Class Form1
                                 regulationTo(LineNum) = line.Substring(line.IndexOf("   -") + 4)
                                 lineFlg = 4
                             ElseIf lineFlg = 3 Then
-                                If regulationKey(LineNum).ToString.Length > 0 Then
+                                If regulationKey(LineNum).Length > 0 Then
                                     regulationKey(LineNum) += vbNewLine & line
                                 End If
                             ElseIf lineFlg = 4 Then
-                                If regulationTo(LineNum).ToString.Length > 0 Then
+                                If regulationTo(LineNum).Length > 0 Then
                                     regulationTo(LineNum) += vbNewLine & line
                                 End If
                             End If

@@ -6,9 +6,9 @@ Partial Public Class Form1
     ''' klasör becomes the image file name prefix. Returns a listing of picture sizes.
     ''' </summary>
     Private Function fileDivision_richRegulation(ByVal klasör As String)
-        Dim repStr, repStr2 As String
-        Dim bold1, bold2, italik1, italik2, tire1, tire2, satırbasıbasi1, paragrafbasi1, i, j, k, l, tabloBehınızdakı1, tabloBehınızdakı2, resimBasi1, resimBasi2, renk1, renk2 As Integer
-        Dim renk, renkstr, resimEnWidth, resimEnHeight, resimstring As String
+        Dim repStr As String
+        Dim bold1, bold2, j, renk1 As Integer
+        Dim renkstr, resimEnWidth, resimEnHeight, resimstring As String
         Dim colorsayı As String
         Dim ilkayıt As Integer
 

@@ -6,15 +6,13 @@ Partial Public Class Form1
     ''' Placeholders such as &amp;Sayfa; and &amp;gövde1; are filled in later by TablePageLinks.
     ''' </summary>
     Public Sub LinklersUAT(ByVal link As String) 'Kodları tetikler
-        Dim Header1, Header2, writeLink As String
+        Dim writeLink As String
         Select Case link
             Case "2" 'link için
-                Header1 = "<i><a href=" & Chr(34) & "#aaaa" & Chr(34) & " style=" & Chr(34) & "color:#xxyyzz;text-decoration:none;font-size:xxpt;margin-left:10pt;font-face:Arial, Verdana,Sans-serif" & Chr(34) & "></a></i><br>"
-                writeLink = Header1 'Web body link
+                writeLink = "<i><a href=" & Chr(34) & "#aaaa" & Chr(34) & " style=" & Chr(34) & "color:#xxyyzz;text-decoration:none;font-size:xxpt;margin-left:10pt;font-face:Arial, Verdana,Sans-serif" & Chr(34) & "></a></i><br>" 'Web body link
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\webBaşlıkLinkKod.txt", writeLink, False)
             Case "3" 'link için
-                Header2 = "<a name=aaaa><a href=" & Chr(34) & "#bbbb" & Chr(34) & " style=" & Chr(34) & "color:#xxyyzz;text-decoration:none;" & Chr(34) & "></a>"
-                writeLink = Header2 'Web body link
+                writeLink = "<a name=aaaa><a href=" & Chr(34) & "#bbbb" & Chr(34) & " style=" & Chr(34) & "color:#xxyyzz;text-decoration:none;" & Chr(34) & "></a>" 'Web body link
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\webBaşaLinkKod.txt", writeLink, False)
             Case "Table1"
                 writeLink = "
