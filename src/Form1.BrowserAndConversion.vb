@@ -183,7 +183,7 @@ Partial Public Class Form1
     Private Sub TableLayoutPanel1_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TableLayoutPanel1.GotFocus
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles outButton.Click
+    Private Sub outButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles outButton.Click
         ' The panel sits at TextBox1.Left only while enlarged, so this tells which way to toggle;
         ' the caption names the next action.
         If TableLayoutPanel1.Left = TextBox1.Left Then
@@ -195,7 +195,7 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Sub button13Click()
+    Private Sub outButtonClick()
         If TableLayoutPanel1.Left = TextBox1.Left Then
             webResize("web1", 0)
         ElseIf TableLayoutPanel1.Left <> TextBox1.Left Then

@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub TitleLinksToolStripMenuItem_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TitleLinksToolStripMenuItem.Click
+    Private Sub TitleLinksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TitleLinksToolStripMenuItem.Click
         Dim sonuç, dosyaDIYOL As String
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
         sonuç = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.UTF8)
@@ -257,7 +257,7 @@ Partial Public Class Form1
         page = digitNumber - 1
         ' The last page number is the first number minus one plus the count of files with the same
         ' extension in the same folder. For example, first page 1 and 12 .htm files gives 12.
-        For Each 目 In My.Computer.FileSystem.GetFiles(Mid(fileName, 1, fileName.LastIndexOf("\")), FileIO.SearchOption.SearchTopLevelOnly, "*." & Mid(fileName, fileName.LastIndexOf(".") + 2))
+        For Each dosya In My.Computer.FileSystem.GetFiles(Mid(fileName, 1, fileName.LastIndexOf("\")), FileIO.SearchOption.SearchTopLevelOnly, "*." & Mid(fileName, fileName.LastIndexOf(".") + 2))
             page = page + 1
         Next
         Numara = page

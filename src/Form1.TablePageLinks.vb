@@ -156,7 +156,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Menu options are stored under HKCU\GalteZaKey as the strings "True"/"False".
     ''' </summary>
-    Private Sub TitlelinksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TitleLinksMenuItem.Click 'Başlık ve linkleri alma seçeneklerini belirler
+    Private Sub TitleLinksMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TitleLinksMenuItem.Click 'Başlık ve linkleri alma seçeneklerini belirler
         If TitleLinksMenuItem.Checked = False Then
             TitleLinksMenuItem.Checked = True
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "TitleLinksMenuItem", "True")
