@@ -234,8 +234,9 @@ Partial Public Class Form1
         Dim line As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "bold;")
         line = InputBox("link place sign: Title link place finder?", "SIGN PLACE FINDER", line)
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", line)
-        ' başlıkLinkler asks for the finder only while k is empty, so the new one is used from now on.
-        k = line
+        ' başlıkLinkler asks for the finder only while işaretYerBulucu is empty, so the new one is
+        ' used from now on.
+        işaretYerBulucu = line
     End Sub
 
     Private Function linklerFrame(ByVal fileName)

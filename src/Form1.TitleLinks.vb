@@ -43,27 +43,27 @@ Partial Public Class Form1
             If MessagesMenu.Checked Then MsgBox("Top sign placed here! : " & Mid(girişdeğişken, imleçYeri, 50))
         End If
 
-        If h = 0 Then
-            ' While h is zero it is asked for, with a default of 3. Heading text shorter than h
-            ' only gets the "aa#" mark and never becomes a link.
-            h = InputBox("link place sign: Title length?",, 3)
+        If başlıkUzunluğu = 0 Then
+            ' While başlıkUzunluğu is zero it is asked for, with a default of 3. Heading text
+            ' shorter than başlıkUzunluğu only gets the "aa#" mark and never becomes a link.
+            başlıkUzunluğu = InputBox("link place sign: Title length?",, 3)
         End If
 
-        If k = "" Then
+        If işaretYerBulucu = "" Then
             ' The finder text is kept in the current user's registry, so the last answer is
             ' offered next time.
-            k = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "bold;")
-            k = InputBox("link place sign: Title link place finder?", "SIGN PLACE FINDER", k)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", k)
+            işaretYerBulucu = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", "bold;")
+            işaretYerBulucu = InputBox("link place sign: Title link place finder?", "SIGN PLACE FINDER", işaretYerBulucu)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "işaretyerbulucu", işaretYerBulucu)
         End If
 
         If InStr(girişdeğişken, "&Sayfalara_Linkler;", CompareMethod.Text) > 0 Then
 
-            ' When "&Sayfalara_Linkler;" is present, the search for k starts there and text before
-            ' it is ignored. The marker itself is removed once marking is over.
-            bulundu = InStr(InStr(girişdeğişken, "&Sayfalara_Linkler;", CompareMethod.Text), girişdeğişken, k, CompareMethod.Text)
+            ' When "&Sayfalara_Linkler;" is present, the search for işaretYerBulucu starts there and
+            ' text before it is ignored. The marker itself is removed once marking is over.
+            bulundu = InStr(InStr(girişdeğişken, "&Sayfalara_Linkler;", CompareMethod.Text), girişdeğişken, işaretYerBulucu, CompareMethod.Text)
         Else
-            bulundu = InStr(girişdeğişken, k, CompareMethod.Text)
+            bulundu = InStr(girişdeğişken, işaretYerBulucu, CompareMethod.Text)
         End If
 
         If MessagesMenu.Checked Then
@@ -72,10 +72,10 @@ Partial Public Class Form1
             End If
         End If
 
-        If k = "<b>" Or k = "<i>" Or k = "<u>" Then
-            If k = "<b>" Then
+        If işaretYerBulucu = "<b>" Or işaretYerBulucu = "<i>" Or işaretYerBulucu = "<u>" Then
+            If işaretYerBulucu = "<b>" Then
                 koyuTr = "</b>"
-            ElseIf k = "<i>" Then
+            ElseIf işaretYerBulucu = "<i>" Then
                 koyuTr = "</i>"
             Else
                 koyuTr = "</u>"
@@ -88,10 +88,11 @@ Partial Public Class Form1
         brc = InStr(bulundu + 1, girişdeğişken, ">", CompareMethod.Text)
         brk = InStr(bulundu + 1, girişdeğişken, "<", CompareMethod.Text)
         ' When "<" comes before ">" and there is text between them, the match sits in plain text.
-        ' brc then moves to the last character of k, so the heading starts right after k.
+        ' brc then moves to the last character of işaretYerBulucu, so the heading starts right
+        ' after it.
         If brk < brc Then
             If brk - bulundu > 1 Then
-                If Not Trim(Mid(girişdeğişken, bulundu + 1, brk - bulundu - 1)) = "" Then brc = bulundu + k.Length - 1
+                If Not Trim(Mid(girişdeğişken, bulundu + 1, brk - bulundu - 1)) = "" Then brc = bulundu + işaretYerBulucu.Length - 1
             End If
         End If
 
@@ -120,15 +121,15 @@ Partial Public Class Form1
             ' twice. "aa#" is also found inside "aaa#", so a heading refused in review stays refused.
             If InStr(başlık, "aa#", CompareMethod.Text) > 0 Or InStr(başlık, "ccc#", CompareMethod.Text) > 0 Then
 
-            ElseIf başlık.Length >= h Then
+            ElseIf başlık.Length >= başlıkUzunluğu Then
                 If Mid(başlık, 1, 2) = vbCrLf Then
                     brc = brc + 2
                 End If
                 If TitleDeselectToolStripMenuItem.Checked = True Then
 
-                    ' A mark is placed only when the last k before brc comes after the last
-                    ' closing tag, that is, while brc is still inside the k element.
-                    If InStrRev(girişdeğişken, koyuTr, brc, CompareMethod.Text) < InStrRev(girişdeğişken, k, brc, CompareMethod.Text) Then
+                    ' A mark is placed only when the last işaretYerBulucu before brc comes after the
+                    ' last closing tag, that is, while brc is still inside the işaretYerBulucu element.
+                    If InStrRev(girişdeğişken, koyuTr, brc, CompareMethod.Text) < InStrRev(girişdeğişken, işaretYerBulucu, brc, CompareMethod.Text) Then
                         If brc - 1 + 150 <= girişdeğişken.Length Then
                             yer = MsgBox("Shall the link place sign be inserted to here?" & vbCrLf & vbCrLf & Mid(girişdeğişken, brc - 1, 150), MsgBoxStyle.YesNoCancel, "Link Place")
                         Else
@@ -149,7 +150,7 @@ Partial Public Class Form1
 
                     End If
                 Else
-                    If InStrRev(girişdeğişken, koyuTr, brc, CompareMethod.Text) < InStrRev(girişdeğişken, k, brc, CompareMethod.Text) Then
+                    If InStrRev(girişdeğişken, koyuTr, brc, CompareMethod.Text) < InStrRev(girişdeğişken, işaretYerBulucu, brc, CompareMethod.Text) Then
                         girişdeğişken = Mid(girişdeğişken, 1, brc) & "aaa#" & Mid(girişdeğişken, brc + 1)
 
                     End If
@@ -157,7 +158,7 @@ Partial Public Class Form1
 
             Else
                 If başlık.Length > 0 Then
-                    If InStrRev(girişdeğişken, koyuTr, brc, CompareMethod.Text) < InStrRev(girişdeğişken, k, brc, CompareMethod.Text) Then
+                    If InStrRev(girişdeğişken, koyuTr, brc, CompareMethod.Text) < InStrRev(girişdeğişken, işaretYerBulucu, brc, CompareMethod.Text) Then
 
                         girişdeğişken = Mid(girişdeğişken, 1, brc) & "aa#" & Mid(girişdeğişken, brc + 1)
                     End If
@@ -165,21 +166,21 @@ Partial Public Class Form1
 
             End If
 
-            bulundu = InStr(bulundu + 1, girişdeğişken, k, CompareMethod.Text)
+            bulundu = InStr(bulundu + 1, girişdeğişken, işaretYerBulucu, CompareMethod.Text)
 
             brc = InStr(bulundu + 1, girişdeğişken, ">", CompareMethod.Text)
 
             brk = InStr(bulundu + 1, girişdeğişken, "<", CompareMethod.Text)
             If brk < brc Then
                 If brk - bulundu > 1 Then
-                    If Not Trim(Mid(girişdeğişken, bulundu + 1, brk - bulundu - 1)) = "" Then brc = bulundu + k.Length - 1
+                    If Not Trim(Mid(girişdeğişken, bulundu + 1, brk - bulundu - 1)) = "" Then brc = bulundu + işaretYerBulucu.Length - 1
                 End If
             End If
         Loop
 
         ' Second pass for <b>, <i> and <u>. Each line after a <br> inside the element becomes its
         ' own heading.
-        If (k = "<b>" Or k = "<i>" Or k = "<u>") AndAlso InStr(girişdeğişken, "aa#", CompareMethod.Text) > 0 Then
+        If (işaretYerBulucu = "<b>" Or işaretYerBulucu = "<i>" Or işaretYerBulucu = "<u>") AndAlso InStr(girişdeğişken, "aa#", CompareMethod.Text) > 0 Then
             bulundu = InStr(girişdeğişken, "aa#", CompareMethod.Text)
             Do While bulundu > 0
                 ' Adding 3 skips past "aa#". "aa#" is also found inside "aaa#", so both kinds of
@@ -188,7 +189,7 @@ Partial Public Class Form1
                 brc = InStr(bulundu, girişdeğişken, koyuTr, CompareMethod.Text)
                 If brc = 0 Then Exit Do
 
-                If brc - bulundu >= h Then
+                If brc - bulundu >= başlıkUzunluğu Then
 
                     brk = InStr(bulundu, girişdeğişken, "<br>", CompareMethod.Text)
                     If brk > 0 Then başlık = Mid(girişdeğişken, brk, 30)
@@ -228,7 +229,7 @@ Partial Public Class Form1
                             yazıBoyu = Replace(yazıBoyu, vbCr, "", 1, -1, CompareMethod.Text)
                             yazıBoyu = Replace(yazıBoyu, vbLf, "", 1, -1, CompareMethod.Text)
 
-                            If Trim(yazıBoyu).Length >= h Then
+                            If Trim(yazıBoyu).Length >= başlıkUzunluğu Then
 
                                 If InStr(yazıBoyu, "aa#", CompareMethod.Text) > 0 Or InStr(yazıBoyu, "ccc#", CompareMethod.Text) > 0 Then
 
@@ -261,7 +262,7 @@ Partial Public Class Form1
 
                                 End If
                             End If
-                        ElseIf (InStr(brk, girişdeğişken, "<br>", CompareMethod.Text) - brk) >= h Then
+                        ElseIf (InStr(brk, girişdeğişken, "<br>", CompareMethod.Text) - brk) >= başlıkUzunluğu Then
 
                             yazıBoyu = Mid(girişdeğişken, brk, InStr(brk, girişdeğişken, "<br>", CompareMethod.Text) - brk)
                             y1 = InStr(yazıBoyu, "<", CompareMethod.Text)
@@ -283,7 +284,7 @@ Partial Public Class Form1
                             yazıBoyu = Replace(yazıBoyu, vbCr, "", 1, -1, CompareMethod.Text)
                             yazıBoyu = Replace(yazıBoyu, vbLf, "", 1, -1, CompareMethod.Text)
 
-                            If Trim(yazıBoyu).Length >= h Then
+                            If Trim(yazıBoyu).Length >= başlıkUzunluğu Then
                                 If InStr(yazıBoyu, "aa#", CompareMethod.Text) > 0 Or InStr(yazıBoyu, "ccc#", CompareMethod.Text) > 0 Then
 
                                 ElseIf TitleDeselectToolStripMenuItem.Checked = True Then
@@ -459,7 +460,7 @@ Ptitlekaldimi:
                 End If
             End If
 
-            If j = 0 Then j = 1
+            If anaBaşlıkİşareti = 0 Then anaBaşlıkİşareti = 1
 
             ' The arrays grow by one for each heading. y1 is the heading's order, and "yerimleci"
             ' & y1 becomes its anchor name.
@@ -555,7 +556,7 @@ Ptitlekaldimi:
 
                     End If
 
-                    j = -1 * j
+                    anaBaşlıkİşareti = -1 * anaBaşlıkİşareti
                 Case 1
                     If w3 = 0 Then
                         yargıstr = "6pt"

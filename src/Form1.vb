@@ -128,8 +128,8 @@ Partial Public Class Form1
     Dim uzunlukLong As Long
     Dim webbrowserKontrol As Integer
     Dim areaSize As Integer
-    Dim h, j As Integer
-    Dim k As String
+    Dim başlıkUzunluğu, anaBaşlıkİşareti As Integer
+    Dim işaretYerBulucu As String
 
     ''' <summary>
     ''' InitializeComponent must run first in the constructor. Every control field is Nothing until
