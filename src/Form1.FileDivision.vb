@@ -7,16 +7,16 @@ Partial Public Class Form1
     ''' line count of 0 or less skips splitting.
     ''' </summary>
     Private Sub fileDivision()
-        Dim fileExtension As String
+        Dim pieceText As String
         ' Zero-based offset just past the last line taken so far. After the first piece, 0 means
         ' the rest of the text and ends the loop.
         Dim endFile As Long
         Dim lastFileNumber As String = ""
-        Dim p1 As String
+        Dim ekler As String
         Dim TXTfileExtension As String = ""
 
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            Dim directoryName2, allChars1 As String
+            Dim directoryName2, directoryPath As String
             Dim pos1, pos2, lineEnd As Long
             ' An empty or non-numeric answer, including Cancel, fails the conversion to Integer.
             Dim lineNumber As Integer = InputBox("Line numbers for each file", "Line Numbers", 50)
@@ -27,8 +27,8 @@ Partial Public Class Form1
             ' dot gives a length of -1, which Mid rejects.
             directoryName2 = Mid(directoryName2, 1, directoryName2.LastIndexOf("."))
             directoryName2 = InputBox("Directory name for the files", "Directory Name", directoryName2)
-            allChars1 = Mid(OpenFileDialog1.FileName, 1, OpenFileDialog1.FileName.LastIndexOf("\")) + "\" + directoryName2
-            If My.Computer.FileSystem.DirectoryExists(allChars1) = False Then My.Computer.FileSystem.CreateDirectory(allChars1)
+            directoryPath = Mid(OpenFileDialog1.FileName, 1, OpenFileDialog1.FileName.LastIndexOf("\")) + "\" + directoryName2
+            If My.Computer.FileSystem.DirectoryExists(directoryPath) = False Then My.Computer.FileSystem.CreateDirectory(directoryPath)
 
             Dim fileNumber, subjectList As Integer
             Dim changes1, markerTemplate, alignment As String
@@ -59,7 +59,7 @@ Partial Public Class Form1
                 pos2 = 0
                 pos1 = 0
                 subjectList = 0
-                p1 = ""
+                ekler = ""
                 fileNumber = InputBox("Beginning File Name Number", "Beginning Number", 1)
                 ' Lowered by one because the loop raises it before naming each piece.
                 fileNumber = fileNumber - 1
@@ -145,54 +145,54 @@ Partial Public Class Form1
                             End Try
                             Application.DoEvents()
 
-                            fileExtension = RichTextBox2.SelectedRtf
+                            pieceText = RichTextBox2.SelectedRtf
                             ' The <ru> tags are parked as [ru] so that every other angle bracket
                             ' is escaped. The control's plain text later becomes the HTML body,
                             ' where only these tags and the inserted div tags act as markup.
-                            fileExtension = fileExtension.Replace("<ru>", "[ru]")
-                            fileExtension = fileExtension.Replace("</ru>", "[/ru]")
-                            fileExtension = fileExtension.Replace("<", "&lt;")
-                            fileExtension = fileExtension.Replace(">", "&gt;")
-                            fileExtension = fileExtension.Replace("[ru]", "<ru>")
-                            fileExtension = fileExtension.Replace("[/ru]", "</ru>")
+                            pieceText = pieceText.Replace("<ru>", "[ru]")
+                            pieceText = pieceText.Replace("</ru>", "[/ru]")
+                            pieceText = pieceText.Replace("<", "&lt;")
+                            pieceText = pieceText.Replace(">", "&gt;")
+                            pieceText = pieceText.Replace("[ru]", "<ru>")
+                            pieceText = pieceText.Replace("[/ru]", "</ru>")
                             ' This is the marker in its RTF form, with the non-ASCII letters
                             ' written as hex escapes. Only the first one is removed.
-                            fileExtension = Replace(fileExtension, "#B\'f6l\'fcm;", "", 1, 1)
-                            .Rtf = fileExtension
+                            pieceText = Replace(pieceText, "#B\'f6l\'fcm;", "", 1, 1)
+                            .Rtf = pieceText
                             Application.DoEvents()
-                            RichTextBox1.SaveFile(allChars1 & "\" & directoryName2 & lastFileNumber & ".rtf", RichTextBoxStreamType.RichText)
+                            RichTextBox1.SaveFile(directoryPath & "\" & directoryName2 & lastFileNumber & ".rtf", RichTextBoxStreamType.RichText)
 
                             ' Adds one entry per piece, separated by blank lines, for the
                             ' _Ekler.txt file written after the loop.
-                            p1 = p1 & vbCrLf & vbCrLf & vbCrLf & lastFileNumber & ": " & fileDivision_richRegulation(directoryName2 & lastFileNumber)
+                            ekler = ekler & vbCrLf & vbCrLf & vbCrLf & lastFileNumber & ": " & fileDivision_richRegulation(directoryName2 & lastFileNumber)
 
                             ' The RTF is re-read from the control, so the searches below see it as
                             ' the control wrote it back.
-                            fileExtension = .Rtf
+                            pieceText = .Rtf
                             '***<ru></ru> etiketleri kontrolü
                             If (subjectList And -1) <> 0 Then
-                                pos1 = InStr(fileExtension, "<ru>", CompareMethod.Text) ' ru Etiketlerinin Başlangıcı
+                                pos1 = InStr(pieceText, "<ru>", CompareMethod.Text) ' ru Etiketlerinin Başlangıcı
                                 If pos1 > 0 Then
-                                    pos2 = InStr(fileExtension, "</ru>", CompareMethod.Text) ' ru Etiketlerinin Sonu
+                                    pos2 = InStr(pieceText, "</ru>", CompareMethod.Text) ' ru Etiketlerinin Sonu
                                     If pos2 > 0 Then
                                         If pos2 < pos1 Then
-                                            pos2 = fileExtension.IndexOf("\pard", 0)
-                                            fileExtension = fileExtension.Substring(0, pos2) & "<ru>" & fileExtension.Substring(pos2)
+                                            pos2 = pieceText.IndexOf("\pard", 0)
+                                            pieceText = pieceText.Substring(0, pos2) & "<ru>" & pieceText.Substring(pos2)
                                         End If
                                     End If
                                 Else
-                                    pos2 = fileExtension.IndexOf("\pard", 0)
-                                    fileExtension = fileExtension.Substring(0, pos2) & "<ru>" & fileExtension.Substring(pos2)
+                                    pos2 = pieceText.IndexOf("\pard", 0)
+                                    pieceText = pieceText.Substring(0, pos2) & "<ru>" & pieceText.Substring(pos2)
                                 End If
                             End If
 
-                            pos2 = InStrRev(fileExtension, "</ru>", -1, CompareMethod.Text)
-                            pos1 = InStrRev(fileExtension, "<ru>", -1, CompareMethod.Text)
+                            pos2 = InStrRev(pieceText, "</ru>", -1, CompareMethod.Text)
+                            pos1 = InStrRev(pieceText, "<ru>", -1, CompareMethod.Text)
                             ' If the last <ru> has no later </ru>, the block is closed before the
                             ' final \par and bit 2 is set for the next piece.
                             If (pos2 < pos1 And pos2 > 0 And pos1 > 0) Or (pos1 > 0 And pos2 = 0) Then
-                                pos2 = InStrRev(fileExtension, "\par", -1, CompareMethod.Binary)
-                                fileExtension = Mid(fileExtension, 1, pos2 - 1) & "</ru>" & Mid(fileExtension, pos2)
+                                pos2 = InStrRev(pieceText, "\par", -1, CompareMethod.Binary)
+                                pieceText = Mid(pieceText, 1, pos2 - 1) & "</ru>" & Mid(pieceText, pos2)
                                 If (subjectList And 2) = 0 Then subjectList = subjectList + 2
                             ElseIf pos1 = 0 And pos2 > 0 Then
                                 MsgBox("There is problem with <ru></ru> matching at n number = " & fileNumber)
@@ -202,35 +202,35 @@ Partial Public Class Form1
                             '***<ru></ru> etiketleri kontrolü bitti
 
                             '*****Start Allignments*****
-                            If InStr(fileExtension, "\pard\q", CompareMethod.Text) > 0 Then
+                            If InStr(pieceText, "\pard\q", CompareMethod.Text) > 0 Then
                                 ' The first \pard\q with a known alignment gets an opening div.
                                 ' pos1 is converted to 1-based for Mid.
-                                pos1 = fileExtension.IndexOf(("\pard\q"))
-                                alignment = fileExtension.Substring(fileExtension.IndexOf(("\pard\q")) + "\pard".Length, 3) 'qc, qr, ql, qj
+                                pos1 = pieceText.IndexOf(("\pard\q"))
+                                alignment = pieceText.Substring(pieceText.IndexOf(("\pard\q")) + "\pard".Length, 3) 'qc, qr, ql, qj
                                 pos1 = pos1 + 1
                                 pos2 = 1
                                 Do While pos2 = 1
                                     Select Case alignment
                                         Case "\qc"
-                                            fileExtension = Mid(fileExtension, 1, pos1 - 1) & "<div align=center>" & Mid(fileExtension, pos1)
+                                            pieceText = Mid(pieceText, 1, pos1 - 1) & "<div align=center>" & Mid(pieceText, pos1)
                                             pos1 = pos1 + "<div align=center>".Length
                                             pos2 = 0
                                         Case "\qr"
-                                            fileExtension = Mid(fileExtension, 1, pos1 - 1) & "<div align=right>" & Mid(fileExtension, pos1)
+                                            pieceText = Mid(pieceText, 1, pos1 - 1) & "<div align=right>" & Mid(pieceText, pos1)
                                             pos1 = pos1 + "<div align=right>".Length
                                             pos2 = 0
                                         Case "\ql"
-                                            fileExtension = Mid(fileExtension, 1, pos1 - 1) & "<div align=left>" & Mid(fileExtension, pos1)
+                                            pieceText = Mid(pieceText, 1, pos1 - 1) & "<div align=left>" & Mid(pieceText, pos1)
                                             pos1 = pos1 + "<div align=left>".Length
                                             pos2 = 0
                                         Case "\qj"
-                                            fileExtension = Mid(fileExtension, 1, pos1 - 1) & "<div align=justify>" & Mid(fileExtension, pos1)
+                                            pieceText = Mid(pieceText, 1, pos1 - 1) & "<div align=justify>" & Mid(pieceText, pos1)
                                             pos1 = pos1 + "<div align=justify>".Length
                                             pos2 = 0
                                         Case Else
-                                            pos1 = InStr(pos1 + 1, fileExtension, "\pard\q", CompareMethod.Text)
+                                            pos1 = InStr(pos1 + 1, pieceText, "\pard\q", CompareMethod.Text)
                                             If pos1 > 0 Then
-                                                alignment = Mid(fileExtension, pos1 + "\pard".Length, 3)
+                                                alignment = Mid(pieceText, pos1 + "\pard".Length, 3)
                                                 pos2 = 1
                                             Else
                                                 pos2 = 0
@@ -240,78 +240,78 @@ Partial Public Class Form1
                                 ' Every later \pard is checked. The same alignment is kept open, a
                                 ' different one closes the current div and opens a new one, and a
                                 ' plain "\pard " only closes it.
-                                pos1 = InStr(pos1 + 1, fileExtension, "\pard", CompareMethod.Text)
+                                pos1 = InStr(pos1 + 1, pieceText, "\pard", CompareMethod.Text)
                                 Do While pos1 > 0
-                                    If Mid(fileExtension, pos1 + "\pard".Length, 3) = alignment Then
-                                        pos1 = InStr(pos1 + 1, fileExtension, "\pard", CompareMethod.Text)
-                                    ElseIf Mid(fileExtension, pos1 + "\pard".Length, 3) = "\qr" Then
-                                        fileExtension = Mid(fileExtension, 1, pos1 - 1) & "</div><div align=right>" & Mid(fileExtension, pos1)
-                                        pos1 = InStr(pos1 + "</div><div align=right>".Length + 1, fileExtension, "\pard", CompareMethod.Text)
+                                    If Mid(pieceText, pos1 + "\pard".Length, 3) = alignment Then
+                                        pos1 = InStr(pos1 + 1, pieceText, "\pard", CompareMethod.Text)
+                                    ElseIf Mid(pieceText, pos1 + "\pard".Length, 3) = "\qr" Then
+                                        pieceText = Mid(pieceText, 1, pos1 - 1) & "</div><div align=right>" & Mid(pieceText, pos1)
+                                        pos1 = InStr(pos1 + "</div><div align=right>".Length + 1, pieceText, "\pard", CompareMethod.Text)
                                         alignment = "\qr"
-                                    ElseIf Mid(fileExtension, pos1 + "\pard".Length, 3) = "\ql" Then
-                                        fileExtension = Mid(fileExtension, 1, pos1 - 1) & "</div><div align=left>" & Mid(fileExtension, pos1)
-                                        pos1 = InStr(pos1 + "</div><div align=left>".Length + 1, fileExtension, "\pard", CompareMethod.Text)
+                                    ElseIf Mid(pieceText, pos1 + "\pard".Length, 3) = "\ql" Then
+                                        pieceText = Mid(pieceText, 1, pos1 - 1) & "</div><div align=left>" & Mid(pieceText, pos1)
+                                        pos1 = InStr(pos1 + "</div><div align=left>".Length + 1, pieceText, "\pard", CompareMethod.Text)
                                         alignment = "\ql"
-                                    ElseIf Mid(fileExtension, pos1 + "\pard".Length, 3) = "\qc" Then
-                                        fileExtension = Mid(fileExtension, 1, pos1 - 1) & "</div><div align=center>" & Mid(fileExtension, pos1)
-                                        pos1 = InStr(pos1 + "</div><div align=center>".Length + 1, fileExtension, "\pard", CompareMethod.Text)
+                                    ElseIf Mid(pieceText, pos1 + "\pard".Length, 3) = "\qc" Then
+                                        pieceText = Mid(pieceText, 1, pos1 - 1) & "</div><div align=center>" & Mid(pieceText, pos1)
+                                        pos1 = InStr(pos1 + "</div><div align=center>".Length + 1, pieceText, "\pard", CompareMethod.Text)
                                         alignment = "\qc"
-                                    ElseIf Mid(fileExtension, pos1 + "\pard".Length, 3) = "\qj" Then
-                                        fileExtension = Mid(fileExtension, 1, pos1 - 1) & "</div><div align=justify>" & Mid(fileExtension, pos1)
-                                        pos1 = InStr(pos1 + "</div><div align=justify>".Length + 1, fileExtension, "\pard", CompareMethod.Text)
+                                    ElseIf Mid(pieceText, pos1 + "\pard".Length, 3) = "\qj" Then
+                                        pieceText = Mid(pieceText, 1, pos1 - 1) & "</div><div align=justify>" & Mid(pieceText, pos1)
+                                        pos1 = InStr(pos1 + "</div><div align=justify>".Length + 1, pieceText, "\pard", CompareMethod.Text)
                                         alignment = "\qj"
-                                    ElseIf Mid(fileExtension, pos1 + "\pard".Length, 1) = " " Then
-                                        fileExtension = Mid(fileExtension, 1, pos1 - 1) & "</div>" & Mid(fileExtension, pos1)
-                                        pos1 = InStr(pos1 + "</div>".Length + 1, fileExtension, "\pard", CompareMethod.Text)
+                                    ElseIf Mid(pieceText, pos1 + "\pard".Length, 1) = " " Then
+                                        pieceText = Mid(pieceText, 1, pos1 - 1) & "</div>" & Mid(pieceText, pos1)
+                                        pos1 = InStr(pos1 + "</div>".Length + 1, pieceText, "\pard", CompareMethod.Text)
                                         alignment = " "
                                     Else
-                                        pos1 = InStr(pos1 + 1, fileExtension, "\pard", CompareMethod.Text)
+                                        pos1 = InStr(pos1 + 1, pieceText, "\pard", CompareMethod.Text)
                                     End If
                                 Loop
                                 ' Closes the last open div before the final \par, unless the text
                                 ' has already returned to plain paragraphs.
                                 If alignment <> " " Then
-                                    pos2 = InStrRev(fileExtension, "\par", -1, CompareMethod.Binary)
-                                    fileExtension = Mid(fileExtension, 1, pos2 - 1) & "</div>" & Mid(fileExtension, pos2)
+                                    pos2 = InStrRev(pieceText, "\par", -1, CompareMethod.Binary)
+                                    pieceText = Mid(pieceText, 1, pos2 - 1) & "</div>" & Mid(pieceText, pos2)
                                 End If
                             End If
                             '*****End Allignments*****
-                            .Rtf = fileExtension
+                            .Rtf = pieceText
                             ' The <ru> tags become HTML comments in the ht.rtf, txt and html
                             ' output.
                             .Rtf = .Rtf.Replace("<ru>", "<!--ru-->")
                             .Rtf = .Rtf.Replace("</ru>", "<!--/ru-->")
-                            RichTextBox1.SaveFile(allChars1 & "\" & directoryName2 & lastFileNumber & "ht.rtf", RichTextBoxStreamType.RichText)
-                            RichTextBox1.SaveFile(allChars1 & "\" & directoryName2 & lastFileNumber & ".txt", RichTextBoxStreamType.UnicodePlainText)
+                            RichTextBox1.SaveFile(directoryPath & "\" & directoryName2 & lastFileNumber & "ht.rtf", RichTextBoxStreamType.RichText)
+                            RichTextBox1.SaveFile(directoryPath & "\" & directoryName2 & lastFileNumber & ".txt", RichTextBoxStreamType.UnicodePlainText)
 
                         Else 'If TXTfileExtension <> ".txt" Then
                             Try
                                 If endFile > 0 Then
                                     ' Mid is 1-based, so the piece runs from offset pos2 up to
                                     ' endFile.
-                                    fileExtension = Mid(changes1, pos2 + 1, (endFile - pos2))
+                                    pieceText = Mid(changes1, pos2 + 1, (endFile - pos2))
                                 Else
-                                    fileExtension = Mid(changes1, pos2 + 1, changes1.Length - pos2)
+                                    pieceText = Mid(changes1, pos2 + 1, changes1.Length - pos2)
                                 End If
                             Catch ex As Exception
                                 endFile = 0
-                                fileExtension = Mid(changes1, pos2 + 1, changes1.Length - pos2)
+                                pieceText = Mid(changes1, pos2 + 1, changes1.Length - pos2)
                             End Try
                             Application.DoEvents()
                             ' For plain text, the marker is removed as written, and only its first
                             ' occurrence.
-                            fileExtension = Replace(fileExtension, "#Bölüm;", "", 1, 1)
+                            pieceText = Replace(pieceText, "#Bölüm;", "", 1, 1)
                         End If 'If TXTfileExtension <> ".txt" Then
                         Application.DoEvents()
-                        If TXTfileExtension <> ".txt" Then fileExtension = RichTextBox1.Text
+                        If TXTfileExtension <> ".txt" Then pieceText = RichTextBox1.Text
 
                         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\HyperMarkerLanguage.txt") = False Then LinklersUAT("MarkerLanguage")
                         markerTemplate = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\HyperMarkerLanguage.txt")
                         ' The body is inserted first, so a title placeholder inside the body could
                         ' be matched if the template's own placeholder comes later.
-                        fileExtension = Replace(markerTemplate, "&Gövde;", fileExtension, 1, 1, CompareMethod.Text)
-                        fileExtension = Replace(fileExtension, "&Başlik;", directoryName2, 1, 1, CompareMethod.Text)
-                        My.Computer.FileSystem.WriteAllText(allChars1 & "\" & directoryName2 & lastFileNumber & ".html", fileExtension, False)
+                        pieceText = Replace(markerTemplate, "&Gövde;", pieceText, 1, 1, CompareMethod.Text)
+                        pieceText = Replace(pieceText, "&Başlik;", directoryName2, 1, 1, CompareMethod.Text)
+                        My.Computer.FileSystem.WriteAllText(directoryPath & "\" & directoryName2 & lastFileNumber & ".html", pieceText, False)
                         TextBox1.Text = lastFileNumber
                         Application.DoEvents()
                     Loop While endFile > 0
@@ -323,8 +323,8 @@ Partial Public Class Form1
                     changes1 = Replace(changes1, "\b ", "^\cf1 ", 1, -1, CompareMethod.Text)
                     changes1 = Replace(changes1, "\b\", "^\cf1\", 1, -1, CompareMethod.Text)
                     RichTextBox1.Rtf = changes1
-                    fileExtension = Me.RichTextBox1.Text
-                    Me.RichTextBox1.SaveFile(allChars1 & "\Degisen.rtf", RichTextBoxStreamType.RichText)
+                    pieceText = Me.RichTextBox1.Text
+                    Me.RichTextBox1.SaveFile(directoryPath & "\Degisen.rtf", RichTextBoxStreamType.RichText)
 
                 End If 'If lineNumber > 0 Then
 
@@ -332,9 +332,9 @@ Partial Public Class Form1
                 ' Yes overwrites _Ekler.txt and No appends to it. Entries are collected only for
                 ' rich-text sources.
                 If changes1 = MsgBoxResult.Yes Then
-                    If p1 <> "" Then My.Computer.FileSystem.WriteAllText(allChars1 & "\" & directoryName2 & "_Ekler.txt", p1, False)
+                    If ekler <> "" Then My.Computer.FileSystem.WriteAllText(directoryPath & "\" & directoryName2 & "_Ekler.txt", ekler, False)
                 Else
-                    If p1 <> "" Then My.Computer.FileSystem.WriteAllText(allChars1 & "\" & directoryName2 & "_Ekler.txt", p1, True)
+                    If ekler <> "" Then My.Computer.FileSystem.WriteAllText(directoryPath & "\" & directoryName2 & "_Ekler.txt", ekler, True)
                 End If
 
                 If TXTfileExtension <> ".txt" Then
@@ -344,11 +344,11 @@ Partial Public Class Form1
                     TextBox2.Visible = True
                 Else
                     ' For plain text, this shows the last HTML page written.
-                    TextBox2.Text = fileExtension
+                    TextBox2.Text = pieceText
                 End If
             End With
         End If
-        fileExtension = ""
+        pieceText = ""
     End Sub
 
 End Class
