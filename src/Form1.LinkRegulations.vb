@@ -88,7 +88,7 @@ Partial Public Class Form1
 
     Private Function linkRegulations(ByVal astring As String, ByVal title As String)
         Dim regulationKey(0), regulationTo(0), LineStr, Line, ack As String
-        Dim LineNum, lineFlg, letterCount As Integer
+        Dim LineNum, lineFlg, regulationIndex As Integer
         Dim regulationNumber As Integer
         ' regulationNumber is a new local, so it is 0 here and this block runs on every call.
         If regulationNumber = 0 Then
@@ -149,25 +149,25 @@ Partial Public Class Form1
             ReDim Preserve regulationTo(regulationNumber - 1)
             If MessagesMenu.Checked Then
                 LineStr = "Previous Saved HTML Document Regulations:"
-                For letterCount = 0 To regulationNumber - 1
+                For regulationIndex = 0 To regulationNumber - 1
                     Try
-                        regulationKey(letterCount) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & letterCount, "")
-                        regulationTo(letterCount) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & letterCount, "")
+                        regulationKey(regulationIndex) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & regulationIndex, "")
+                        regulationTo(regulationIndex) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & regulationIndex, "")
                         ' The text between <TITLE> and </TITLE> in both key and replacement is
                         ' replaced by the current title and stored back. For example,
                         ' "<TITLE>old</TITLE>" with title "x" becomes "<TITLE>x</TITLE>", where 7
                         ' is the length of "<TITLE>". The match is case-sensitive.
-                        If regulationKey(letterCount).Contains("<TITLE>") Then
-                            ack = regulationKey(letterCount)
+                        If regulationKey(regulationIndex).Contains("<TITLE>") Then
+                            ack = regulationKey(regulationIndex)
                             ack = ack.Substring(0, ack.IndexOf("<TITLE>") + 7) & title & ack.Substring(ack.IndexOf("</TITLE>"))
-                            regulationKey(letterCount) = ack
-                            ack = regulationTo(letterCount)
+                            regulationKey(regulationIndex) = ack
+                            ack = regulationTo(regulationIndex)
                             ack = ack.Substring(0, ack.IndexOf("<TITLE>") + 7) & title & ack.Substring(ack.IndexOf("</TITLE>"))
-                            regulationTo(letterCount) = ack
-                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & letterCount, regulationKey(letterCount))
-                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & letterCount, regulationTo(letterCount))
+                            regulationTo(regulationIndex) = ack
+                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & regulationIndex, regulationKey(regulationIndex))
+                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & regulationIndex, regulationTo(regulationIndex))
                         End If
-                        LineStr &= vbNewLine & letterCount + 1 & ": -" & regulationKey(letterCount) & vbNewLine & "   -" & regulationTo(letterCount)
+                        LineStr &= vbNewLine & regulationIndex + 1 & ": -" & regulationKey(regulationIndex) & vbNewLine & "   -" & regulationTo(regulationIndex)
                     Catch
                     End Try
                 Next
@@ -200,19 +200,19 @@ Partial Public Class Form1
             ' Rules run in index order on the output of the previous ones, so an earlier rule can
             ' create or remove matches for a later one. Replace is case-sensitive and changes
             ' every occurrence.
-            For letterCount = 0 To regulationNumber - 1
+            For regulationIndex = 0 To regulationNumber - 1
                 Try
-                    regulationKey(letterCount) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & letterCount, "")
-                    regulationTo(letterCount) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & letterCount, "")
+                    regulationKey(regulationIndex) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & regulationIndex, "")
+                    regulationTo(regulationIndex) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & regulationIndex, "")
                 Catch
                     Continue For
                 End Try
-                If regulationKey(letterCount) = "" Then
-                    If MessagesMenu.Checked Then MsgBox((letterCount + 1) & ". String Regulation can not be done, because 'to be changed?' is null string!:  " & regulationKey(letterCount))
+                If regulationKey(regulationIndex) = "" Then
+                    If MessagesMenu.Checked Then MsgBox((regulationIndex + 1) & ". String Regulation can not be done, because 'to be changed?' is null string!:  " & regulationKey(regulationIndex))
                 Else
-                    astring = Replace(astring, regulationKey(letterCount), regulationTo(letterCount))
+                    astring = Replace(astring, regulationKey(regulationIndex), regulationTo(regulationIndex))
                 End If
-            Next letterCount
+            Next regulationIndex
         ElseIf regulationNumber = 1 Then
             Line = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan", "")
             ack = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç", "")
@@ -240,7 +240,7 @@ Partial Public Class Form1
     End Sub
 
     Private Function linklerFrame(ByVal fileName)
-        Dim ack1, Numara, Table2, linklerTop, Permitted, Sonuç As String
+        Dim ack1, Numara, Table2, linklerTop, paddedPage, Sonuç As String
         Dim digitNumber, page, page2 As Integer
         ' The template is read right after, so it must exist once LinklersUAT returns.
         If Not My.Computer.FileSystem.FileExists(Application.StartupPath & "\Hypertml_Table2.txt") Then
@@ -271,13 +271,13 @@ Partial Public Class Form1
         Sonuç = vbNewLine & "<select id=""mySelect"" onchange=""if(this.options[this.selectedIndex].value != ''){window.top.location.href=this.options[this.selectedIndex].value}"" atomicselection=""true"" style=""background-color: #F4F7EC; font-weight: bold;"">"
         page2 = digitNumber
         Do
-            Permitted = page2
+            paddedPage = page2
             ' Pads to three digits, so 7 becomes "007" and 42 becomes "042". Four or more digits
             ' stay as they are.
-            If Permitted.Length = 1 Then
-                Permitted = "00" & Permitted
-            ElseIf Permitted.Length = 2 Then
-                Permitted = "0" & Permitted
+            If paddedPage.Length = 1 Then
+                paddedPage = "00" & paddedPage
+            ElseIf paddedPage.Length = 2 Then
+                paddedPage = "0" & paddedPage
             End If
 
             ' Each row of Table2 holds four cells. A page whose number leaves remainder 1 inserts
@@ -289,19 +289,19 @@ Partial Public Class Form1
                     ' Page file names keep the stem minus its last three characters and append the
                     ' padded number. For example, "page001.htm" with page 12 gives "page012.htm",
                     ' so the stem must end in a three-digit number.
-                    linklerTop = Replace(linklerTop, "Adres001.htm", ack1 & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & Permitted & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1))
-                    linklerTop = Replace(linklerTop, "Sayfa001", Permitted & "&nbsp;", 1, 1)
+                    linklerTop = Replace(linklerTop, "Adres001.htm", ack1 & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & paddedPage & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1))
+                    linklerTop = Replace(linklerTop, "Sayfa001", paddedPage & "&nbsp;", 1, 1)
                 Case 2
-                    linklerTop = Replace(linklerTop, "Adres002.htm", ack1 & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & Permitted & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1))
-                    linklerTop = Replace(linklerTop, "Sayfa002", Permitted & "&nbsp;")
+                    linklerTop = Replace(linklerTop, "Adres002.htm", ack1 & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & paddedPage & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1))
+                    linklerTop = Replace(linklerTop, "Sayfa002", paddedPage & "&nbsp;")
                 Case 3
-                    linklerTop = Replace(linklerTop, "Adres003.htm", ack1 & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & Permitted & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1))
-                    linklerTop = Replace(linklerTop, "Sayfa003", Permitted & "&nbsp;")
+                    linklerTop = Replace(linklerTop, "Adres003.htm", ack1 & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & paddedPage & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1))
+                    linklerTop = Replace(linklerTop, "Sayfa003", paddedPage & "&nbsp;")
                 Case 0
-                    linklerTop = Replace(linklerTop, "Adres004.htm", ack1 & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & Permitted & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1))
-                    linklerTop = Replace(linklerTop, "Sayfa004", Permitted)
+                    linklerTop = Replace(linklerTop, "Adres004.htm", ack1 & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & paddedPage & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1))
+                    linklerTop = Replace(linklerTop, "Sayfa004", paddedPage)
             End Select
-            Sonuç = Sonuç & vbNewLine & "<option value=""" & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & Permitted & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1) & """>" & Permitted & "</option>"
+            Sonuç = Sonuç & vbNewLine & "<option value=""" & Mid(sayfaAdresi, 1, sayfaAdresi.LastIndexOf(".") - 3) & paddedPage & Mid(sayfaAdresi, sayfaAdresi.LastIndexOf(".") + 1) & """>" & paddedPage & "</option>"
             page2 += 1
         Loop While page2 <= page
         Sonuç = Sonuç & vbNewLine & "</select>&nbsp;"
