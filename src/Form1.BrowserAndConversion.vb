@@ -206,11 +206,11 @@ Partial Public Class Form1
     End Sub
     'Toplu Cevirme: "web" / "teks"   , bir karşılığı bulmada eksiklikler varsa düzeltiliyor değiştiriliyor.
     Private Sub Altogether_Convert(ByVal teks As String)
-        Dim aString, Text, hex_No As String
-        Dim stt, linkLinkler, i As Long
+        Dim aString, metin, hex_No As String
+        Dim stt, kodSonu, i As Long
         hex_No = Nothing
         i = 1
-        Text = Nothing
+        metin = Nothing
 
         Cursor = Cursors.WaitCursor
         ProgressBar1.Enabled = True
@@ -220,15 +220,15 @@ Partial Public Class Form1
             Case "web"
                 If HtmLongPageToolStripMenuItem.Checked = True And InStr(WebBrowser1.Url.AbsoluteUri, "file:///", CompareMethod.Text) = 0 Then
                     TextBox5.Text = WebBrowser1.Url.AbsoluteUri
-                    Text = WebBrowser1.Document.GetElementsByTagName("html")(0).OuterHtml
+                    metin = WebBrowser1.Document.GetElementsByTagName("html")(0).OuterHtml
                     ' The UTF-8 round trip returns the same text except that lone surrogate chars
                     ' become U+FFFD.
-                    Dim b() As Byte = System.Text.Encoding.UTF8.GetBytes(Text)
-                    Text = System.Text.Encoding.UTF8.GetString(b)
+                    Dim b() As Byte = System.Text.Encoding.UTF8.GetBytes(metin)
+                    metin = System.Text.Encoding.UTF8.GetString(b)
                     ReDim b(0)
                 Else
                     TextBox5.Text = WebBrowser1.Url.AbsoluteUri
-                    Text = WebBrowser1.DocumentText
+                    metin = WebBrowser1.DocumentText
                     If MessagesMenu.Checked = True Then MsgBox("htm source code was taken from webbrowser..")
                 End If
             Case Else
@@ -239,7 +239,7 @@ Partial Public Class Form1
 
 here:
         If Not CheckBox2.Checked Then CheckBox2.Checked = True
-        ProgressBar1.Minimum = 1 : ProgressBar1.Maximum = Len(Text)
+        ProgressBar1.Minimum = 1 : ProgressBar1.Maximum = Len(metin)
 
         'BUL.. DÜZELT
         If LinkDüzeltmeToolStripMenuItem.Checked = True Then
@@ -249,38 +249,38 @@ here:
             If MessagesMenu.Checked = True Then
                 cevap = MsgBox("Do you want really link regulation?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                 ' Any answer but Yes skips the replacement.
-                If cevap <> MsgBoxResult.Yes Then GoTo l
+                If cevap <> MsgBoxResult.Yes Then GoTo htmDüzenle
             End If
 
             ' Only the unnumbered aranan/sonuç pair is read here, and an empty search string is
             ' skipped.
             If aranan <> "" Then
-                Text = Replace(Text, aranan, sonuc)
+                metin = Replace(metin, aranan, sonuc)
             End If
 
 
         End If
-l:
+htmDüzenle:
         'Text the structure of html document is recoverred.>>
-        Text = functionHtmDocumentDüzenleme(Text)
+        metin = functionHtmDocumentDüzenleme(metin)
         ' The web path ends after restructuring and never reaches the letter loop or the TextBox1
         ' append.
         GoTo converting
 here1:
-        Text = TextBox2.Text
+        metin = TextBox2.Text
         ' Typed text containing "<head>", in any case, is handled like a page.
-        If InStr(1, Text, "<head>", CompareMethod.Text) <> 0 Then CheckBox1.Checked = True : GoTo here
+        If InStr(1, metin, "<head>", CompareMethod.Text) <> 0 Then CheckBox1.Checked = True : GoTo here
         ' Decodes decimal references, e.g. "&#1040;" becomes ChrW(1040).
-        stt = InStr(Text, "&#", CompareMethod.Text)
+        stt = InStr(metin, "&#", CompareMethod.Text)
         If stt Then
             Do
-                linkLinkler = InStr(stt, Text, ";", CompareMethod.Text)
-                If linkLinkler > 0 Then
+                kodSonu = InStr(stt, metin, ";", CompareMethod.Text)
+                If kodSonu > 0 Then
                     ' A hex form such as "&#x41;" or a value ChrW rejects ends up in Catch, and
                     ' every later reference is left undecoded.
                     Try
-                        hex_No = Mid(Text, stt + 2, linkLinkler - stt - 2)
-                        Text = Mid(Text, 1, stt - 1) + ChrW(CInt(hex_No)) + Mid(Text, linkLinkler + 1)
+                        hex_No = Mid(metin, stt + 2, kodSonu - stt - 2)
+                        metin = Mid(metin, 1, stt - 1) + ChrW(CInt(hex_No)) + Mid(metin, kodSonu + 1)
                     Catch
                         MsgBox("burada bir farklı bir durum var, unicode karşılık bulmalarda" & vbCrLf & _
                                "Bu kısım aynen bırakılıyor..." & vbCrLf & hex_No)
@@ -289,22 +289,22 @@ here1:
 
                 End If
                 ' Searching from stt + 1 steps past the char just inserted.
-                stt = InStr(stt + 1, Text, "&#", CompareMethod.Text)
+                stt = InStr(stt + 1, metin, "&#", CompareMethod.Text)
             Loop While stt
         End If
 
         'burada düzeltme var 
-        Text = harfDüzeltme(Text, "evet")
+        metin = harfDüzeltme(metin, "evet")
 
         ' hex_No is reused here as the output buffer.
         hex_No = Nothing
         Try
             ' A nonzero Len counts as True, so the loop ends once every char has been taken off
             ' the front.
-            Do While Len(Text)
-                aString = Mid(Text, 1, 1)
+            Do While Len(metin)
+                aString = Mid(metin, 1, 1)
                 hex_No = hex_No & karşılıkBulma(aString)
-                Text = Mid(Text, 2)
+                metin = Mid(metin, 2)
             Loop
         Catch
             MsgBox("An error happened here!")
@@ -453,30 +453,30 @@ vbCrLf & vbCrLf & "You can stretch (enlarge) the textbox""chr(39)""es by double 
         ' Scrolls so the start of the help text is in view.
         TextBox1.SelectionStart = stI
         TextBox1.ScrollToCaret()
-        Dim zzzz As String = MsgBox("char ların ascW leri de gösterilsin mi tek tek?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2)
+        Dim cevap As String = MsgBox("char ların ascW leri de gösterilsin mi tek tek?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2)
         ' From here on the clipboard text is edited, not the textbox.
         strTabela = Clipboard.GetText
 
-        Dim tt As String = ""
+        Dim kodListesi As String = ""
         Dim dizi As Object = strTabela.ToCharArray
-        If zzzz = MsgBoxResult.Yes Then
+        If cevap = MsgBoxResult.Yes Then
             For i As Integer = 0 To UBound(dizi)
-                tt &= vbCrLf & dizi(i) & " " & AscW(dizi(i))
+                kodListesi &= vbCrLf & dizi(i) & " " & AscW(dizi(i))
             Next
         End If
         ' The default 9 is the tab char; Val of non-numeric input gives 0, which goes to the error
         ' branch.
-        Dim bu As Integer = Val(InputBox("Metinde değiştirilecek Char'ın ASCW Code'u?", , 9))
+        Dim charKodu As Integer = Val(InputBox("Metinde değiştirilecek Char'ın ASCW Code'u?", , 9))
         Dim boşluk As String = InputBox("Insert edilecek harf veya String?", , "TAB ")
-        If bu > 0 And boşluk <> "" Then
+        If charKodu > 0 And boşluk <> "" Then
             ' Every occurrence is replaced.
-            strTabela = strTabela.Replace(ChrW(bu), boşluk)
+            strTabela = strTabela.Replace(ChrW(charKodu), boşluk)
         Else
             MsgBox("Verilerde HATA var! Metin aynen kalıyor!")
         End If
-        If zzzz = MsgBoxResult.Yes Then
+        If cevap = MsgBoxResult.Yes Then
             ' The result goes in front of what TextBox1 already held.
-            TextBox1.Text = tt & vbCrLf & vbCrLf & strTabela & vbCrLf & vbCrLf & TextBox1.Text
+            TextBox1.Text = kodListesi & vbCrLf & vbCrLf & strTabela & vbCrLf & vbCrLf & TextBox1.Text
         Else
             TextBox1.Text = strTabela & vbCrLf & vbCrLf & TextBox1.Text
         End If
@@ -484,11 +484,11 @@ vbCrLf & vbCrLf & "You can stretch (enlarge) the textbox""chr(39)""es by double 
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Dim yo As Object = OpenFileDialog1.FileName
+        Dim klasör As Object = OpenFileDialog1.FileName
         ' _CorrectionStr.txt is read from the folder of the last file chosen in OpenFileDialog1,
         ' or, for a name without a folder, from the program's folder, where the run writes it.
-        If InStrRev(yo, "\") > 0 Then yo = Mid(yo, 1, InStrRev(yo, "\") - 1) Else yo = Application.StartupPath
-        Dim text1 As String = My.Computer.FileSystem.ReadAllText(yo & "\_CorrectionStr.txt")
+        If InStrRev(klasör, "\") > 0 Then klasör = Mid(klasör, 1, InStrRev(klasör, "\") - 1) Else klasör = Application.StartupPath
+        Dim text1 As String = My.Computer.FileSystem.ReadAllText(klasör & "\_CorrectionStr.txt")
         ' Each rule begins with ": -"; its search text runs to "   -" and its replacement follows.
         Dim instr1 As Integer = InStr(1, text1, ": -", CompareMethod.Text)
         Dim sayaç As Integer = 0, instr2 As Integer = 0
