@@ -2,14 +2,14 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub FilesRegulationsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FilesRegulationsToolStripMenuItem.Click
-        Dim stra1, stra2, stra3, kaynak, hedef, hedefYol, uzanti, katlogdizin, ba, kat4 As String
+        Dim eskiAdKısmı, stra2, yeniAdKısmı, kaynak, hedef, hedefYol, uzanti, katlogdizin, ba, kat4 As String
         Dim linkAll As String = ""
         Dim kznk, dznk As Long
-        Dim bbb, yeniAd As String
+        Dim cevap, yeniAd As String
         Dim gecici As String = ""
-        Dim t As String = ""
-        Dim kllar(0) As String
-        Dim stra1x(0) As String
+        Dim selectOptionStr As String = ""
+        Dim arananlar(0) As String
+        Dim sonuçlar(0) As String
         Dim kat2 As String = ""
         Dim kat3 As String = ""
         'FOR LinkRegulations Operations
@@ -46,10 +46,10 @@ Partial Public Class Form1
             kat3 = Mid(OpenFileDialog1.FileName, 1, OpenFileDialog1.FileName.LastIndexOf("\")) + kat3
             If Not My.Computer.FileSystem.DirectoryExists(kat3) Then My.Computer.FileSystem.CreateDirectory(kat3)
             hedef = linklerFrame(OpenFileDialog1.FileName)
-            ' Splits the frame text at the first "selectOptionStr=". t keeps what follows for
-            ' TablePageLinks, and hedef keeps what precedes it. The marker must be present, since
-            ' a missing one gives Mid a length of -1, which throws.
-            t = Mid(hedef, InStr(hedef, "selectOptionStr=", CompareMethod.Text) + Len("selectOptionStr="))
+            ' Splits the frame text at the first "selectOptionStr=". selectOptionStr keeps what
+            ' follows for TablePageLinks, and hedef keeps what precedes it. The marker must be
+            ' present, since a missing one gives Mid a length of -1, which throws.
+            selectOptionStr = Mid(hedef, InStr(hedef, "selectOptionStr=", CompareMethod.Text) + Len("selectOptionStr="))
             hedef = Mid(hedef, 1, InStr(hedef, "selectOptionStr=", CompareMethod.Text) - 1)
             hedef = linkRegulations(hedef, Trim(gecici))
             If HtmConvertToolStripMenuItem.Checked And RadioButton1.Checked = True Then
@@ -109,8 +109,8 @@ Partial Public Class Form1
         kat3 = ""
         hedef = ""
         If katlogdizin <> Nothing Then 'Dizin in OpenFileDialog Bir sonucu var
-            stra3 = ""
-            stra1 = ""
+            yeniAdKısmı = ""
+            eskiAdKısmı = ""
             stra2 = ""
             ' The default is the chosen file's extension without the dot, e.g. "htm".
             uzanti = InputBox("File extension?", "File extension", Mid(OpenFileDialog1.FileName, OpenFileDialog1.FileName.LastIndexOf(".") + 2))
@@ -177,9 +177,9 @@ Partial Public Class Form1
                     End If
                     If Me.TitleLinksMenuItem.Checked Or Me.TablePageLinksToolStripMenuItem.Checked Then
                         If Me.TablePageLinksToolStripMenuItem.Checked Then
-                            ' t was filled from the frame text above, and both steps run only when
-                            ' TablePageLinks is checked.
-                            hedef = TablePageLinks(foundFile + vbNewLine + hedef, t)
+                            ' selectOptionStr was filled from the frame text above, and both steps
+                            ' run only when TablePageLinks is checked.
+                            hedef = TablePageLinks(foundFile + vbNewLine + hedef, selectOptionStr)
                         End If
                         If Me.TitleLinksMenuItem.Checked Then
                             hedef = başlıkLinkler(hedef, Mid(foundFile, foundFile.LastIndexOf("\") + 2))
@@ -290,21 +290,21 @@ Partial Public Class Form1
                     ' The old and new name parts are asked for only at the first file and are
                     ' reused for all following files. The replacement is case-sensitive. An empty
                     ' answer stops the loop, but the steps after it still run.
-                    If stra3 = "" Then
-                        stra1 = InputBox("Enter current name section, to be replaced with New", "Current Name Section", yeniAd)
-                        If stra1 = "" Then
+                    If yeniAdKısmı = "" Then
+                        eskiAdKısmı = InputBox("Enter current name section, to be replaced with New", "Current Name Section", yeniAd)
+                        If eskiAdKısmı = "" Then
                             MsgBox("Current name section not Entered!, control Menu's once more than Try again from the beginning..")
                             Exit For
                         Else
-                            stra3 = InputBox("Enter new name section", "New Name Section", yeniAd)
-                            If stra3 = "" Then
+                            yeniAdKısmı = InputBox("Enter new name section", "New Name Section", yeniAd)
+                            If yeniAdKısmı = "" Then
                                 MsgBox("New name section not Entered!, control Menu's once more than Try again from the beginning..")
                                 Exit For
                             End If
                         End If
                     End If
-                    If stra1 <> "" And stra3 <> "" Then
-                        yeniAd = Replace(yeniAd, stra1, stra3, 1, -1, CompareMethod.Binary)
+                    If eskiAdKısmı <> "" And yeniAdKısmı <> "" Then
+                        yeniAd = Replace(yeniAd, eskiAdKısmı, yeniAdKısmı, 1, -1, CompareMethod.Binary)
                     Else
                         MsgBox("File Name can not be changed!")
                     End If
@@ -314,10 +314,10 @@ Partial Public Class Form1
 
                     Catch
                         MsgBox(foundFile & " is stayed as before!")
-                        bbb = MsgBox("Do you want to STOP the Rename operation?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Stop Rename Operation?")
+                        cevap = MsgBox("Do you want to STOP the Rename operation?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Stop Rename Operation?")
                         ' Yes only unchecks renaming. The loop goes on processing the remaining
                         ' files without renaming them.
-                        If bbb = MsgBoxResult.Yes Then
+                        If cevap = MsgBoxResult.Yes Then
                             RenameFilesToolStripMenuItem.Checked = False
                         End If
                     End Try
@@ -364,15 +364,15 @@ Partial Public Class Form1
         dznk = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "regulationNumber", 1)
         If dznk > 1 Then
             ' The arrays are declared with one element, so they are grown to hold every entry.
-            ReDim Preserve kllar(dznk - 1)
-            ReDim Preserve stra1x(dznk - 1)
+            ReDim Preserve arananlar(dznk - 1)
+            ReDim Preserve sonuçlar(dznk - 1)
             hedef = "Previous Saved HTML Document Regulations:"
             For kznk = 0 To dznk - 1
                 ' A read that fails leaves that entry out of the list.
                 Try
-                    kllar(kznk) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & kznk, "")
-                    stra1x(kznk) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & kznk, "")
-                    hedef = hedef & vbNewLine & kznk + 1 & ": -" & kllar(kznk) & vbNewLine & "   -" & stra1x(kznk)
+                    arananlar(kznk) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "aranan" & kznk, "")
+                    sonuçlar(kznk) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "sonuç" & kznk, "")
+                    hedef = hedef & vbNewLine & kznk + 1 & ": -" & arananlar(kznk) & vbNewLine & "   -" & sonuçlar(kznk)
                 Catch
                 End Try
             Next
