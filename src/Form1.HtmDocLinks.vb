@@ -7,7 +7,7 @@ Partial Public Class Form1
         Dim Host As String = Nothing
         Dim aPath As String = Nothing
         Dim aPath1 As String
-        Dim imgLegth As Integer
+        Dim imgLength As Integer
         Dim aStart As Long
         Dim result As String = Nothing
 
@@ -54,7 +54,7 @@ Partial Public Class Form1
 
                         ' Length of the old value, used by the splice to cut it out once the new
                         ' text is built.
-                        imgLegth = Len(imgLinkName)
+                        imgLength = Len(imgLinkName)
 
                         If InStr(imgLinkName, "://", CompareMethod.Text) = 0 Then
 
@@ -122,7 +122,7 @@ Partial Public Class Form1
 
                                     ' Keeps everything up to and including aStart, then resumes
                                     ' right after the old value, at its closing quote if it has one.
-                                    aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth)
+                                    aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLength)
 
                                     '-***************
 
@@ -157,9 +157,9 @@ Partial Public Class Form1
 
                                     imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
 
-                                    ' Replaces exactly imgLegth characters starting at aStart, the
+                                    ' Replaces exactly imgLength characters starting at aStart, the
                                     ' whole "src=" included; a quoted value's closing quote stays.
-                                    aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLegth)
+                                    aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLength)
 
                                 Else
 
@@ -185,7 +185,7 @@ Partial Public Class Form1
 
                                     End If
 
-                                    aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLegth)
+                                    aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLength)
 
                                     If HtmLinkAddBulmaToolStripMenuItem.Checked = True Then result += vbCrLf & Mid(aString, aStart, 100) & vbCrLf
 
@@ -252,11 +252,11 @@ Partial Public Class Form1
 
                     If InStr(imgLinkName, "src=", CompareMethod.Text) > 0 Then
 
-                        imgLegth = imgLinkName.Length
+                        imgLength = imgLinkName.Length
                         imgLinkName = Replace(imgLinkName, "src='/", "src='http://" & Host & "/", 1, -1, CompareMethod.Text)
-                        aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLegth)
+                        aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLength)
 
-                        imgLegth = Nothing
+                        imgLength = Nothing
 
                     End If
 
@@ -282,7 +282,7 @@ Partial Public Class Form1
                             If Mid(imgLinkName, 6, 1) = """" Or Mid(imgLinkName, Len(imgLinkName), 1) = "/" Then imgLinkName = Mid(imgLinkName, 1, Len(imgLinkName) - 1)
                         End If
 
-                        imgLegth = Len(imgLinkName)
+                        imgLength = Len(imgLinkName)
 
                         If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
@@ -321,7 +321,7 @@ Partial Public Class Form1
 
                                     imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
                                     ' The "h" at aStart is kept, so the new text starts with "ref=".
-                                    aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth)
+                                    aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLength)
 
                                 ElseIf InStr(imgLinkName, "./", CompareMethod.Text) <> Nothing Then
 
@@ -355,7 +355,7 @@ Partial Public Class Form1
 
                                     imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
 
-                                    aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLegth)
+                                    aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLength)
 
                                 Else
 
@@ -379,7 +379,7 @@ Partial Public Class Form1
 
                                     End If
 
-                                    aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLegth)
+                                    aString = Mid(aString, 1, aStart - 1) & imgLinkName & Mid(aString, aStart + imgLength)
 
                                 End If
 
@@ -443,7 +443,7 @@ Partial Public Class Form1
                         imgLinkName = Mid(aString, aStart + 1, InStr(aStart, aString, "</SCRIPT", CompareMethod.Text) - aStart - 1)
                     End If
 
-                    imgLegth = Len(imgLinkName)
+                    imgLength = Len(imgLinkName)
 
                     If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
 
@@ -488,7 +488,7 @@ Partial Public Class Form1
                                 End If
 
                                 imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
-                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
+                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLength + 1)
 
                             Else
 
@@ -500,7 +500,7 @@ Partial Public Class Form1
                                     imgLinkName = "ref=\" & """" & "http://" & Host & Mid(imgLinkName, InStr(imgLinkName, "/", CompareMethod.Text)) & """"
 
                                 End If
-                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
+                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLength + 1)
                             End If
 
                         Catch
@@ -559,7 +559,7 @@ Partial Public Class Form1
                     End If
 
 
-                    imgLegth = Len(imgLinkName)
+                    imgLength = Len(imgLinkName)
 
 
                     If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
@@ -604,7 +604,7 @@ Partial Public Class Form1
                                 End If
 
                                 imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
-                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
+                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLength + 1)
                             Else
 
                                 ' ##### IF THE LİNKNAME CAN NOT FOUND
@@ -630,7 +630,7 @@ Partial Public Class Form1
 
                                 ' Keeps aString through aStart and resumes right after the old
                                 ' value.
-                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
+                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLength + 1)
 
                             End If
 
@@ -689,7 +689,7 @@ Partial Public Class Form1
                         Exit Do
                     End If
 
-                    imgLegth = Len(imgLinkName)
+                    imgLength = Len(imgLinkName)
 
 
                     If InStr(imgLinkName, "://", CompareMethod.Text) = Nothing Then
@@ -732,7 +732,7 @@ Partial Public Class Form1
                                 End If
 
                                 imgLinkName = Replace(imgLinkName, "&#None;", "", 1, 1, CompareMethod.Text)
-                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
+                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLength + 1)
 
                             Else
 
@@ -742,7 +742,7 @@ Partial Public Class Form1
                                     imgLinkName = "ction=" & """" & "http://" & Host & Mid(imgLinkName, InStr(imgLinkName, "/", CompareMethod.Text)) & """"
                                 End If
 
-                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLegth + 1)
+                                aString = Mid(aString, 1, aStart) & imgLinkName & Mid(aString, aStart + imgLength + 1)
 
                             End If
 

@@ -85,23 +85,23 @@ Partial Public Class Form1
 
             ' Registry.GetValue returns Nothing when the GalteZaKey key does not exist yet, and
             ' returns the default address only when the key exists but has no webAdresi value.
-            Dim ss As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "webAdresi", "http://www.webpage.example")
+            Dim adres As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\GalteZaKey", "webAdresi", "http://www.webpage.example")
 
-            ss = InputBox("Enter the Web address as 'www.sample-site.example'" + vbNewLine + vbNewLine + _
-                               "For just from your computer, enter Null string", "WEB ADRESİ", ss)
+            adres = InputBox("Enter the Web address as 'www.sample-site.example'" + vbNewLine + vbNewLine + _
+                               "For just from your computer, enter Null string", "WEB ADRESİ", adres)
 
             ' In VB an empty string equals Nothing, so an empty or cancelled InputBox opens the
             ' file picker instead of using a web address.
-            If ss = Nothing Then
+            If adres = Nothing Then
                 OpenFileDialog1.ShowDialog()
-                ss = OpenFileDialog1.FileName
+                adres = OpenFileDialog1.FileName
             End If
 
             Button1.Enabled = False
             convertButton.Enabled = False
             ' The address or file path is stored before navigating, so it becomes the suggested
             ' value the next time the box is checked.
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webAdresi", ss)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\GalteZaKey", "webAdresi", adres)
 
             TableLayoutPanel1.Visible = True
 
@@ -110,14 +110,14 @@ Partial Public Class Form1
 
             WebBrowser1.ScriptErrorsSuppressed = True ' SCRİPT HATALARI ÖNLEMEK İÇİN
 
-            WebBrowser1.Navigate(ss) ' etkin ağa göre fayl yüklemek
+            WebBrowser1.Navigate(adres) ' etkin ağa göre fayl yüklemek
 
             ' This check ignores case and only affects the text shown in TextBox5; the browser has
             ' already been given the unprefixed value.
-            If InStr(ss, "http://", CompareMethod.Text) = 0 Then
-                ss = "http://" + ss
+            If InStr(adres, "http://", CompareMethod.Text) = 0 Then
+                adres = "http://" + adres
             End If
-            TextBox5.Text = ss
+            TextBox5.Text = adres
 
         Else
             ' Unchecking stops any page load and hides the browser panel; a maximized window goes

@@ -46,7 +46,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub değişkenYükleme()
-        Dim iASCIIText As String
+        Dim iTableText As String
         Dim iA2 As Integer
         ' If the custom file is missing, this single empty element is all that remains, so every
         ' typed character passes through unchanged.
@@ -86,7 +86,7 @@ Partial Public Class Form1
             If RadioButton2.Checked = True Then
                 ' Entries are "/source,local,foreign"; "+" as foreign means the local letter is
                 ' used.
-                iASCIIText = "Türkçe'den Rusça harflere: TrRs = " &
+                iTableText = "Türkçe'den Rusça harflere: TrRs = " &
                     "/F,Ф,+" &
                     "/G,Г,+" &
                     "/Ğ,ГЬ,Ь" &
@@ -157,7 +157,7 @@ Partial Public Class Form1
                     "/ñ,нг,+" &
                     "/"
             Else
-                iASCIIText = "Rusça'dan Türkçe harflere: TrRs = " &
+                iTableText = "Rusça'dan Türkçe harflere: TrRs = " &
                     "/Ё,Ö,+" &
                 "/Й,Y,+" &
                 "/Ц,S,X" &
@@ -229,19 +229,19 @@ Partial Public Class Form1
             Dim iA As Integer
                 ' Text before the first "/" is a label and is skipped. Every entry must be
                 ' followed by a "/", including the last, or it is lost.
-                iA = InStr(iASCIIText, "/")
+                iA = InStr(iTableText, "/")
                 Do While iA <> 0
                     ReDim Preserve TrRsString(iA2)
                     Try
                         ' When the closing "/" is reached, the next InStr returns 0, the length
                         ' goes negative and Mid throws. The catch then trims that extra slot, so n
                         ' entries plus a closing slash give exactly n elements.
-                        TrRsString(iA2) = Mid(iASCIIText, iA + 1, (InStr(iA + 1, iASCIIText, "/")) - (iA + 1)) 'değişken alma tek char olmalı
+                        TrRsString(iA2) = Mid(iTableText, iA + 1, (InStr(iA + 1, iTableText, "/")) - (iA + 1)) 'değişken alma tek char olmalı
                     Catch ex As Exception
                         ReDim Preserve TrRsString(iA2 - 1)
                         Exit Try
                     Finally
-                        iA = InStr(iA + 1, iASCIIText, "/")
+                        iA = InStr(iA + 1, iTableText, "/")
                         iA2 = iA2 + 1
                     End Try
                 Loop
